@@ -143,6 +143,16 @@ Module Funzioni_Programma
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Image.FromFile for AggiornaIcone's paths: their backslashes become this system's separator,
+    ''' so the icons load on Mono (where the path reaches libgdiplus as it is) as on Windows.
+    ''' </summary>
+    Private Class Image
+        Public Shared Function FromFile(ByVal Percorso As String) As System.Drawing.Image
+            Return System.Drawing.Image.FromFile(Percorso.Replace("\"c, Path.DirectorySeparatorChar))
+        End Function
+    End Class
+
     Public Sub AggiornaIcone(ByVal DimIcone As Integer)
         Try
             With frmMain
