@@ -252,6 +252,10 @@ Module Funzioni_Programma
 #Region "AVVIO DEBUG"
     Public Sub AvviaVelteRa()
 
+        ' Polling starts on slave 0 (NumSlaveSel = 0 below), so its channel count, just set by the
+        ' structure dialog, sizes the arrays; the tree is rebuilt below before it is shown.
+        RealNumChans = Num_Canali(0)
+
         ' 35 entries, indexes 0 to 34.
         ReDim Preserve ValueDATA(34)
         For i = 0 To ValueDATA.Count - 1
@@ -271,6 +275,7 @@ Module Funzioni_Programma
             Inputs_Multidrop(i) = String.Empty
         Next
 
+        frmMain.AggiornaAlberoSelezione()
         frmMain.PulisciLog() 'Cancello campi visualizzati
         frmMain.AggiornaElencoDebug() 'Aggiorna elenco seriale di debug
 

@@ -362,7 +362,7 @@ Partial Public Class frmMain
         Me.lblUdmTemp.Values.Text = "^C"
         Me.PictureBoxLogo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PictureBoxLogo.Image = My.Resources.Connect32
-        Me.PictureBoxLogo.Location = New System.Drawing.Point(1220, 6)
+        Me.PictureBoxLogo.Location = New System.Drawing.Point(1108, 6)
         Me.PictureBoxLogo.Name = "PictureBoxLogo"
         Me.PictureBoxLogo.Size = New System.Drawing.Size(44, 44)
         Me.PictureBoxLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
@@ -373,7 +373,7 @@ Partial Public Class frmMain
         Me.MainSplitContainerHorizontal.Name = "MainSplitContainerHorizontal"
         Me.MainSplitContainerHorizontal.Panel1.Controls.Add(Me.GroupLeft)
         Me.MainSplitContainerHorizontal.Panel2.Controls.Add(Me.MainSplitContainerVertical)
-        Me.MainSplitContainerHorizontal.Size = New System.Drawing.Size(1272, 700)
+        Me.MainSplitContainerHorizontal.Size = New System.Drawing.Size(1160, 640)
         Me.MainSplitContainerHorizontal.SplitterDistance = 320
         Me.MainSplitContainerHorizontal.Panel1MinSize = 100
         Me.MainSplitContainerHorizontal.Visible = False
@@ -390,7 +390,7 @@ Partial Public Class frmMain
         Me.TreeSplitContainerVertical.Orientation = System.Windows.Forms.Orientation.Horizontal
         Me.TreeSplitContainerVertical.Panel1.Controls.Add(Me.TreeViewStruttura)
         Me.TreeSplitContainerVertical.Panel2.Controls.Add(Me.dgvInputs)
-        Me.TreeSplitContainerVertical.Size = New System.Drawing.Size(320, 650)
+        Me.TreeSplitContainerVertical.Size = New System.Drawing.Size(320, 610)
         Me.TreeSplitContainerVertical.SplitterDistance = 500
         Me.TreeViewStruttura.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TreeViewStruttura.HideSelection = False
@@ -422,46 +422,47 @@ Partial Public Class frmMain
         Me.MainSplitContainerVertical.Orientation = System.Windows.Forms.Orientation.Horizontal
         Me.MainSplitContainerVertical.Panel1.Controls.Add(Me.GroupRightTop)
         Me.MainSplitContainerVertical.Panel2.Controls.Add(Me.GroupRightBottom)
-        Me.MainSplitContainerVertical.Size = New System.Drawing.Size(948, 700)
-        Me.MainSplitContainerVertical.SplitterDistance = 150
+        Me.MainSplitContainerVertical.Size = New System.Drawing.Size(836, 640)
+        Me.MainSplitContainerVertical.SplitterDistance = 120
         Me.GroupRightTop.Dock = System.Windows.Forms.DockStyle.Fill
         Me.GroupRightTop.Name = "GroupRightTop"
         Me.GroupRightTop.Panel.Controls.AddRange(New System.Windows.Forms.Control() {Me.CheckButtonInstCurr, Me.CheckButtonRMSCurr, Me.CheckButtonGuadagnoCurr, Me.CheckButtonUserMemory, Me.CheckButtonParametri, Me.CheckButtonOffsetCurr, Me.CheckButtonStatoFusibili, Me.CheckButtonInfoScheda, Me.lblInputs, Me.lblValInputs})
         Me.CheckButtonInstCurr.Location = New System.Drawing.Point(6, 6)
         Me.CheckButtonInstCurr.Name = "CheckButtonInstCurr"
-        Me.CheckButtonInstCurr.Size = New System.Drawing.Size(108, 52)
-        Me.CheckButtonRMSCurr.Location = New System.Drawing.Point(118, 6)
+        Me.CheckButtonInstCurr.Size = New System.Drawing.Size(100, 40)
+        Me.CheckButtonRMSCurr.Location = New System.Drawing.Point(109, 6)
         Me.CheckButtonRMSCurr.Name = "CheckButtonRMSCurr"
-        Me.CheckButtonRMSCurr.Size = New System.Drawing.Size(108, 52)
-        Me.CheckButtonGuadagnoCurr.Location = New System.Drawing.Point(230, 6)
+        Me.CheckButtonRMSCurr.Size = New System.Drawing.Size(100, 40)
+        Me.CheckButtonGuadagnoCurr.Location = New System.Drawing.Point(212, 6)
         Me.CheckButtonGuadagnoCurr.Name = "CheckButtonGuadagnoCurr"
-        Me.CheckButtonGuadagnoCurr.Size = New System.Drawing.Size(108, 52)
-        Me.CheckButtonUserMemory.Location = New System.Drawing.Point(342, 6)
+        Me.CheckButtonGuadagnoCurr.Size = New System.Drawing.Size(100, 40)
+        Me.CheckButtonUserMemory.Location = New System.Drawing.Point(315, 6)
         Me.CheckButtonUserMemory.Name = "CheckButtonUserMemory"
-        Me.CheckButtonUserMemory.Size = New System.Drawing.Size(108, 52)
+        Me.CheckButtonUserMemory.Size = New System.Drawing.Size(100, 40)
         Me.CheckButtonUserMemory.Text = "User Memory"
-        Me.CheckButtonParametri.Location = New System.Drawing.Point(454, 6)
+        Me.CheckButtonParametri.Location = New System.Drawing.Point(418, 6)
         Me.CheckButtonParametri.Name = "CheckButtonParametri"
-        Me.CheckButtonParametri.Size = New System.Drawing.Size(108, 52)
-        Me.CheckButtonOffsetCurr.Location = New System.Drawing.Point(566, 6)
+        Me.CheckButtonParametri.Size = New System.Drawing.Size(100, 40)
+        Me.CheckButtonOffsetCurr.Location = New System.Drawing.Point(521, 6)
         Me.CheckButtonOffsetCurr.Name = "CheckButtonOffsetCurr"
-        Me.CheckButtonOffsetCurr.Size = New System.Drawing.Size(108, 52)
-        Me.CheckButtonStatoFusibili.Location = New System.Drawing.Point(678, 6)
+        Me.CheckButtonOffsetCurr.Size = New System.Drawing.Size(100, 40)
+        Me.CheckButtonStatoFusibili.Location = New System.Drawing.Point(624, 6)
         Me.CheckButtonStatoFusibili.Name = "CheckButtonStatoFusibili"
-        Me.CheckButtonStatoFusibili.Size = New System.Drawing.Size(108, 52)
-        Me.CheckButtonInfoScheda.Location = New System.Drawing.Point(790, 6)
+        Me.CheckButtonStatoFusibili.Size = New System.Drawing.Size(100, 40)
+        Me.CheckButtonInfoScheda.Location = New System.Drawing.Point(727, 6)
         Me.CheckButtonInfoScheda.Name = "CheckButtonInfoScheda"
-        Me.CheckButtonInfoScheda.Size = New System.Drawing.Size(108, 52)
+        Me.CheckButtonInfoScheda.Size = New System.Drawing.Size(100, 40)
         Me.CheckButtonInfoScheda.Text = "Info"
         Me.CheckSet.CheckButtons.AddRange(New ComponentFactory.Krypton.Toolkit.KryptonCheckButton() {Me.CheckButtonInstCurr, Me.CheckButtonRMSCurr, Me.CheckButtonGuadagnoCurr, Me.CheckButtonUserMemory, Me.CheckButtonParametri, Me.CheckButtonOffsetCurr, Me.CheckButtonStatoFusibili, Me.CheckButtonInfoScheda})
-        Me.lblInputs.Location = New System.Drawing.Point(6, 70)
+        Me.CheckSet.CheckedButton = Me.CheckButtonInstCurr
+        Me.lblInputs.Location = New System.Drawing.Point(6, 50)
         Me.lblInputs.Name = "lblInputs"
-        Me.lblInputs.Size = New System.Drawing.Size(110, 24)
+        Me.lblInputs.Size = New System.Drawing.Size(110, 20)
         Me.lblInputs.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblValInputs.Font = New System.Drawing.Font("Courier New", 10.0!, System.Drawing.FontStyle.Bold)
-        Me.lblValInputs.Location = New System.Drawing.Point(118, 70)
+        Me.lblValInputs.Location = New System.Drawing.Point(118, 50)
         Me.lblValInputs.Name = "lblValInputs"
-        Me.lblValInputs.Size = New System.Drawing.Size(780, 24)
+        Me.lblValInputs.Size = New System.Drawing.Size(700, 20)
         Me.lblValInputs.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'GroupRightBottom: the readings table, or the frame log with its save, clear and pause buttons
@@ -478,17 +479,17 @@ Partial Public Class frmMain
         Me.buttonSpecLog.Text = "Log"
         Me.buttonSpecTabella.Text = "Tab"
         Me.btnSave.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnSave.Location = New System.Drawing.Point(560, 4)
+        Me.btnSave.Location = New System.Drawing.Point(448, 4)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(120, 32)
         Me.btnSave.Visible = False
         Me.btnClear.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnClear.Location = New System.Drawing.Point(684, 4)
+        Me.btnClear.Location = New System.Drawing.Point(572, 4)
         Me.btnClear.Name = "btnClear"
         Me.btnClear.Size = New System.Drawing.Size(120, 32)
         Me.btnClear.Visible = False
         Me.btnPause.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnPause.Location = New System.Drawing.Point(808, 4)
+        Me.btnPause.Location = New System.Drawing.Point(696, 4)
         Me.btnPause.Name = "btnPause"
         Me.btnPause.Size = New System.Drawing.Size(120, 32)
         Me.btnPause.Values.Image = My.Resources.Pause
@@ -525,7 +526,7 @@ Partial Public Class frmMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1272, 820)
+        Me.ClientSize = New System.Drawing.Size(1160, 740)
         Me.Controls.Add(Me.PanelPrincipale)
         Me.Controls.Add(Me.StatusStrip)
         Me.Controls.Add(Me.MenuStripMain)

@@ -304,6 +304,18 @@ End Class
 Public Class KryptonForm
     Inherits Form
 
+    ''' <summary>A caption that appears with the text keeps the client area as the designer set it.</summary>
+    Public Overrides Property Text As String
+        Get
+            Return MyBase.Text
+        End Get
+        Set(value As String)
+            Dim client As Size = ClientSize
+            MyBase.Text = value
+            ClientSize = client
+        End Set
+    End Property
+
     Protected Overrides Sub OnLoad(e As EventArgs)
         KryptonManager.Apply(Me)
         MyBase.OnLoad(e)
@@ -555,6 +567,11 @@ Public Class KryptonHeaderGroup
         End Set
     End Property
 
+    ''' <summary>A header group asks for the room of its header; its panel takes what is left.</summary>
+    Public Overrides Function GetPreferredSize(proposedSize As Size) As Size
+        Return If(_header.Dock = DockStyle.Top, New Size(Width, _header.Height), New Size(_header.Width, Height))
+    End Function
+
     Friend Sub ApplyHeader()
         Dim turned As Boolean = (_position = VisualOrientation.Right OrElse _position = VisualOrientation.Left)
         _header.Dock = If(turned, If(_position = VisualOrientation.Right, DockStyle.Right, DockStyle.Left), DockStyle.Top)
@@ -575,17 +592,17 @@ Public Class KryptonHeaderGroup
     End Sub
 
     Private Sub PaintHeading(sender As Object, e As PaintEventArgs)
-        Using font As New Font(Font, FontStyle.Bold), brush As New SolidBrush(KryptonManager.HeaderText)
+        Using bold As New Font(Me.Font, FontStyle.Bold), brush As New SolidBrush(KryptonManager.HeaderText)
             If _header.Dock = DockStyle.Top Then
                 Dim left As Integer = 4
                 For Each spec As ButtonSpecHeaderGroup In ButtonSpecs
                     If spec.Button.Dock = DockStyle.Left Then left += spec.Button.Width
                 Next
-                e.Graphics.DrawString(Text, font, brush, left, (_header.Height - font.Height) \ 2)
+                e.Graphics.DrawString(Text, bold, brush, left, (_header.Height - bold.Height) \ 2)
             Else
-                e.Graphics.TranslateTransform(_header.Width - (_header.Width - font.Height) \ 2, 4 + If(ButtonSpecs.Count > 0, 28, 0))
+                e.Graphics.TranslateTransform(_header.Width - (_header.Width - bold.Height) \ 2, 4 + If(ButtonSpecs.Count > 0, 28, 0))
                 e.Graphics.RotateTransform(90)
-                e.Graphics.DrawString(Text, font, brush, 0, 0)
+                e.Graphics.DrawString(Text, bold, brush, 0, 0)
             End If
         End Using
     End Sub
