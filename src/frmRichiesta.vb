@@ -19,6 +19,7 @@ Public Class frmRichiesta
         ' Only a whole number from 0 to MaxValInput is accepted; anything else keeps the dialog open.
         If Not Long.TryParse(txtRisposta.Text.Trim, Valore) OrElse Valore < 0 OrElse Valore > MaxValInput Then
             MessageBox.Show(ResourcesLang(85) & " : 0 ... " & MaxValInput.ToString, ResourcesLang(22), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            txtRisposta.Focus()
             txtRisposta.SelectAll()
             Exit Sub
         End If

@@ -50,11 +50,11 @@ Friend Module Aiuti
     ''' Settings of a new user: Remote on 127.0.0.1 at the given port (or serial COM1/COM2), and
     ''' one 8-channel slave at address 1.
     ''' </summary>
-    Friend Sub Impostazioni(protocollo As Integer, porta As Integer, Optional seriale As Boolean = False)
+    Friend Sub Impostazioni(protocollo As Integer, porta As Integer, Optional seriale As Boolean = False, Optional numSlave As Integer = 0)
         With VelteRa.My.Settings
             .LinguaPC = 1 : .Tema = 1 : .Icone = 0 : .Protocollo = protocollo : .Ser_Rem = seriale
             .Ip_Addr_0 = 127 : .Ip_Addr_1 = 0 : .Ip_Addr_2 = 0 : .Ip_Addr_3 = 1 : .Port = porta
-            .Type_Slave = 0 : .Num_Slave = 0 : .Addr_Slave = 1 : .Num_Ch_01 = 1 : .TimeScan = 20
+            .Type_Slave = 0 : .Num_Slave = numSlave : .Addr_Slave = 1 : .Num_Ch_01 = 1 : .TimeScan = 20
             .PortaComPC_1 = 0 : .PortaComPC_2 = 1 : .BaudRate_1 = 0 : .Parità_1 = 0 : .BaudRate_2 = 0 : .Parità_2 = 0
             .Save()
         End With
@@ -76,7 +76,7 @@ Friend Module Aiuti
             SuUI(Sub() Guardia = New Dialoghi())
             ' Not waited for: the Offline dialog's modal loop is where the program then waits.
             Marshal.BeginInvoke(New Action(Sub() VelteRa.My.MyProject.Forms.frmSplashScreen.Show()))
-            Assert.True(Attendi(Function() Offline() IsNot Nothing))
+            Assert.True(Attendi(Function() Offline() IsNot Nothing AndAlso Guardia.Visti.Count > 0))
             _avvio = SuUI(Function() New List(Of String)(Guardia.Visti))
         End If
         Return _avvio
@@ -106,7 +106,8 @@ Friend Module Aiuti
                         Finally
                             Guardia.Gestione = Nothing
                         End Try
-                        Return New List(Of String)(Guardia.Visti)
+                        ' The Offline dialog is where the program rests between the jobs.
+                        Return Guardia.Visti.Where(Function(v) Not v.StartsWith("frmOffline:")).ToList()
                     End Function)
     End Function
 
@@ -114,16 +115,17 @@ Friend Module Aiuti
     ''' From the Offline dialog, Start (F4) with the given settings: the structure dialog is
     ''' confirmed and, on serial, the mode chosen; returns once polling runs.
     ''' </summary>
-    Friend Sub Online(protocollo As Integer, porta As Integer, Optional seriale As Boolean = False, Optional multidrop As Boolean = False)
+    Friend Sub Online(protocollo As Integer, porta As Integer, Optional seriale As Boolean = False, Optional multidrop As Boolean = False, Optional numSlave As Integer = 0)
         Avvia()
-        Impostazioni(protocollo, porta, seriale)
+        Impostazioni(protocollo, porta, seriale, numSlave)
         Finestre(Sub() Tasto(Offline(), Keys.F4),
                  Function(f)
                      If TypeOf f Is frmStruttura Then f.BeginInvoke(New Action(AddressOf DirectCast(f, frmStruttura).btnOK.PerformClick)) : Return True
                      If TypeOf f Is frmSceltaModalita Then Tasto(f, If(multidrop, Keys.M, Keys.S)) : Return True
                      Return False
                  End Function)
-        Assert.True(Attendi(Function() Offline() Is Nothing AndAlso FlgStartDebug AndAlso Principale.MainSplitContainerHorizontal.Visible))
+        ' FlgAvvioPolling goes back to False once the tree has been rebuilt after the Offline dialog.
+        Assert.True(Attendi(Function() Offline() Is Nothing AndAlso Not FlgAvvioPolling AndAlso FlgStartDebug AndAlso Principale.MainSplitContainerHorizontal.Visible))
     End Sub
 
     ''' <summary>Stop (F4 in the main window) and back to the Offline dialog; returns the windows seen.</summary>
@@ -132,21 +134,8 @@ Friend Module Aiuti
                  Guardia.Visti.Clear()
                  Tasto(Principale, Keys.F4)
              End Sub)
-        Assert.True(Attendi(Function() Offline() IsNot Nothing))
+        Assert.True(Attendi(Function() Offline() IsNot Nothing AndAlso Guardia.Visti.Contains("frmOffline:Offline")))
         Return SuUI(Function() New List(Of String)(Guardia.Visti))
-    End Function
-
-    ''' <summary>Starts a device stand-in on a free loopback port and returns it and its port.</summary>
-    Friend Function AvviaDevice(protocollo As String, registri As String, Optional extra As String = "") As Tuple(Of Process, Integer)
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim porta As Integer = DirectCast(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        Dim file As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(file, registri)
-        Dim p As Process = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2} ""{3}"" {4}", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Device.exe"), protocollo, porta, file, extra)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        p.StandardOutput.ReadLine() ' "device ... listening on ..."
-        Return Tuple.Create(p, porta)
     End Function
 
 End Module
@@ -182,5 +171,39 @@ Friend Class Dialoghi
                 Exit For
             End If
         Next
+    End Sub
+End Class
+
+''' <summary>A device stand-in started on a free loopback port; its printed lines are kept.</summary>
+Friend Class Dispositivo
+    Implements IDisposable
+    Public ReadOnly Porta As Integer
+    Public ReadOnly Righe As New Concurrent.ConcurrentQueue(Of String)
+    Private ReadOnly P As Process
+
+    Public Sub New(protocollo As String, registri As String, Optional extra As String = "")
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Porta = DirectCast(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim file As String = "-" ' no file: every slave answers
+        If registri <> String.Empty Then
+            file = IO.Path.GetTempFileName()
+            IO.File.WriteAllText(file, registri)
+        End If
+        P = New Process With {.StartInfo = New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2} ""{3}"" {4}", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Device.exe"), protocollo, Porta, file, extra)) With {.UseShellExecute = False, .RedirectStandardOutput = True}}
+        AddHandler P.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then Righe.Enqueue(e.Data)
+        P.Start()
+        P.BeginOutputReadLine()
+        Assert.True(Attendi(Function() Righe.Any(Function(r) r.Contains("listening"))))
+    End Sub
+
+    ''' <summary>Whether the device has stored this value, as its write line tells.</summary>
+    Public Function Scritto(slave As Integer, registro As Integer, valore As Long) As Boolean
+        Return Attendi(Function() Righe.Any(Function(r) r.EndsWith(String.Format("write slave {0} reg {1} = {2}", slave, registro, valore))))
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not P.HasExited Then P.Kill()
     End Sub
 End Class

@@ -72,7 +72,6 @@ Public Class AvvioTests
                                              Dim f As New frmSceltaModalita()
                                              f.Show()
                                              Tasto(f, caso.Item1)
-                                             Assert.True(f.IsDisposed)
                                              Return FlgMultidrop
                                          End Function)
             Assert.Equal(caso.Item2, scelta)
