@@ -134,8 +134,57 @@ Friend Module Aiuti
                  Guardia.Visti.Clear()
                  Tasto(Principale, Keys.F4)
              End Sub)
-        Assert.True(Attendi(Function() Offline() IsNot Nothing AndAlso Guardia.Visti.Contains("frmOffline:Offline")))
+        Assert.True(Attendi(Function() Offline() IsNot Nothing AndAlso Guardia.Visti.Contains("frmOffline:Offline")),
+                    SuUI(Function() String.Format("close {0} thread {1} timer {2} msg {3} seen {4} forms {5}", FlgClose, ThreadTx.ThreadState, Principale.TimerTesti.Enabled, Fase_Messaggio, String.Join(",", Guardia.Visti), String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & If(f.Visible, "+", "-"))))))
         Return SuUI(Function() New List(Of String)(Guardia.Visti))
+    End Function
+
+    ''' <summary>Column 1 (the values) of the grid, row by row.</summary>
+    Friend Function Valori() As String()
+        Return Principale.dgvSlave.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
+    End Function
+
+    Friend Function Mostra(ParamArray attesi() As String) As Boolean
+        If Attendi(Function() Valori().Take(attesi.Length).SequenceEqual(attesi)) Then Return True
+        Assert.Equal(attesi, SuUI(Function() Valori().Take(attesi.Length).ToArray()))
+        Return False
+    End Function
+
+    Friend Sub Vista(tastoF As Keys)
+        SuUI(Sub() Tasto(Principale, Keys.Control Or tastoF))
+    End Sub
+
+    ''' <summary>Clicks a grid cell as the mouse does (the write button is column 4).</summary>
+    Friend Sub ClicCella(colonna As Integer, riga As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Principale.dgvSlave, {New DataGridViewCellEventArgs(colonna, riga)})
+    End Sub
+
+    ''' <summary>Types an answer in the input dialog and presses OK (then Annulla, if it stays open).</summary>
+    Friend Function Risposta(valore As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If TypeOf f IsNot frmRichiesta Then Return False
+                   Dim r As frmRichiesta = DirectCast(f, frmRichiesta)
+                   r.txtRisposta.Text = valore
+                   r.BeginInvoke(New Action(Sub()
+                                                r.btnOK.PerformClick()
+                                                If r.Visible Then r.btnAnnulla.PerformClick()
+                                            End Sub))
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Answers Yes to a question box and a path to a save dialog.</summary>
+    Friend Function SiEFile(percorso As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim tasti = f.Controls.OfType(Of Button)()
+                   Dim si As Button = tasti.FirstOrDefault(Function(b) b.Text = "Yes")
+                   If si IsNot Nothing Then f.BeginInvoke(New Action(AddressOf si.PerformClick)) : Return True
+                   Dim nome As ComboBox = f.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   If nome Is Nothing Then Return False
+                   nome.Text = percorso
+                   f.BeginInvoke(New Action(AddressOf tasti.First(Function(b) b.Text = "Save").PerformClick))
+                   Return True
+               End Function
     End Function
 
 End Module
@@ -207,3 +256,48 @@ Friend Class Dispositivo
         If Not P.HasExited Then P.Kill()
     End Sub
 End Class
+
+''' <summary>
+''' The serial line stand-in of the README (stubs/serial/serial.sh): COM1 (and COM2) in the working
+''' folder, where Mono looks for them, joined to the given TCP ports.
+''' </summary>
+Friend Class LineaSeriale
+    Implements IDisposable
+    Private ReadOnly Gruppi As New List(Of String)
+
+    Public Sub New(ParamArray porte() As Integer)
+        Dim script As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "serial", "serial.sh"))
+        Dim p As Process = Process.Start(New ProcessStartInfo("sh", String.Format("""{0}"" ""{1}"" {2}", script, Environment.CurrentDirectory, String.Join(" ", porte))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        For Each riga As String In p.StandardOutput.ReadToEnd().Split(ControlChars.Lf)
+            If riga.Contains(" pid ") Then Gruppi.Add(riga.Substring(riga.LastIndexOf(" ") + 1))
+        Next
+        p.WaitForExit()
+        Assert.Equal(porte.Length, Gruppi.Count)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For n As Integer = 1 To Gruppi.Count
+            Process.Start("kill", "-- -" & Gruppi(n - 1)).WaitForExit()
+            IO.File.Delete("COM" & n)
+        Next
+    End Sub
+End Class
+
+''' <summary>A peer on a free loopback port that answers every request with the given bytes.</summary>
+Friend Module Pari
+    Friend Function Peer(risposta As Byte()) As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim th As New Thread(Sub()
+                                 Using c As Net.Sockets.TcpClient = l.AcceptTcpClient(), s As Net.Sockets.NetworkStream = c.GetStream()
+                                     Dim buf(255) As Byte
+                                     Do While s.Read(buf, 0, buf.Length) > 0
+                                         s.Write(risposta, 0, risposta.Length)
+                                     Loop
+                                 End Using
+                                 l.Stop()
+                             End Sub) With {.IsBackground = True}
+        th.Start()
+        Return DirectCast(l.LocalEndpoint, Net.IPEndPoint).Port
+    End Function
+End Module

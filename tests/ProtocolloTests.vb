@@ -63,23 +63,6 @@ Public Class ProtocolloTests
         End Using
     End Sub
 
-    ''' <summary>A peer on a free loopback port that answers every request with the given bytes.</summary>
-    Private Function Peer(risposta As Byte()) As Integer
-        Dim l As New TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim th As New Threading.Thread(Sub()
-                                           Using c As TcpClient = l.AcceptTcpClient(), s As NetworkStream = c.GetStream()
-                                               Dim buf(255) As Byte
-                                               Do While s.Read(buf, 0, buf.Length) > 0
-                                                   s.Write(risposta, 0, risposta.Length)
-                                               Loop
-                                           End Using
-                                           l.Stop()
-                                       End Sub) With {.IsBackground = True}
-        th.Start()
-        Return DirectCast(l.LocalEndpoint, Net.IPEndPoint).Port
-    End Function
-
     <Fact>
     Public Sub RisposteKernel_SenzaSTXOSenzaACKSonoErrori()
         Collegato(0, Peer(Text.Encoding.ASCII.GetBytes("1234CA" & Chr(3))), Sub() Assert.Equal("Read Error", ReadAddress("256", "WORD_WIDE", 0, 0)))

@@ -8,54 +8,6 @@ Public Class TcpTests
     Private Const REG_MODBUS As String = "1 30001 6" & vbLf & "1 30002 1200" & vbLf & "1 30003 65535" & vbLf &
         "1 40101 42" & vbLf & "2 30001 1" & vbLf & "2 30002 6" & vbLf & "2 30004 15"
 
-    ''' <summary>Column 1 (the values) of the grid, row by row.</summary>
-    Private Function Valori() As String()
-        Return Principale.dgvSlave.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
-    End Function
-
-    Private Function Mostra(ParamArray attesi() As String) As Boolean
-        If Attendi(Function() Valori().Take(attesi.Length).SequenceEqual(attesi)) Then Return True
-        Assert.Equal(attesi, SuUI(Function() Valori().Take(attesi.Length).ToArray()))
-        Return False
-    End Function
-
-    Private Sub Vista(tastoF As Keys)
-        SuUI(Sub() Tasto(Principale, Keys.Control Or tastoF))
-    End Sub
-
-    ''' <summary>Clicks a grid cell as the mouse does (the write button is column 4).</summary>
-    Private Sub ClicCella(colonna As Integer, riga As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Principale.dgvSlave, {New DataGridViewCellEventArgs(colonna, riga)})
-    End Sub
-
-    ''' <summary>Types an answer in the input dialog and presses OK (then Annulla, if it stays open).</summary>
-    Private Function Risposta(valore As String) As Func(Of Form, Boolean)
-        Return Function(f)
-                   If TypeOf f IsNot frmRichiesta Then Return False
-                   Dim r As frmRichiesta = DirectCast(f, frmRichiesta)
-                   r.txtRisposta.Text = valore
-                   r.BeginInvoke(New Action(Sub()
-                                                r.btnOK.PerformClick()
-                                                If r.Visible Then r.btnAnnulla.PerformClick()
-                                            End Sub))
-                   Return True
-               End Function
-    End Function
-
-    ''' <summary>Answers Yes to a question box and a path to a save dialog.</summary>
-    Private Function SiEFile(percorso As String) As Func(Of Form, Boolean)
-        Return Function(f)
-                   Dim tasti = f.Controls.OfType(Of Button)()
-                   Dim si As Button = tasti.FirstOrDefault(Function(b) b.Text = "Yes")
-                   If si IsNot Nothing Then f.BeginInvoke(New Action(AddressOf si.PerformClick)) : Return True
-                   Dim nome As ComboBox = f.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                   If nome Is Nothing Then Return False
-                   nome.Text = percorso
-                   f.BeginInvoke(New Action(AddressOf tasti.First(Function(b) b.Text = "Save").PerformClick))
-                   Return True
-               End Function
-    End Function
-
     <Fact>
     Public Sub Kernel_LetturaViste()
         Using d As New Dispositivo("kernel", REG_KERNEL)

@@ -6,7 +6,7 @@ set -e
 [ $# -ge 2 ] || { echo "usage: $0 <program folder> <port for COM1> [<port for COM2>]" >&2; exit 2; }
 here=$(cd "$(dirname "$0")" && pwd)
 lib="$here/build/libmodemlines.so"
-[ -f "$lib" ] || { mkdir -p "$here/build"; gcc -shared -fPIC -O2 -o "$lib" "$here/modemlines.c" -ldl; }
+[ "$lib" -nt "$here/modemlines.c" ] || { mkdir -p "$here/build"; gcc -shared -fPIC -O2 -o "$lib" "$here/modemlines.c" -ldl; }
 dir=$(cd "$1" && pwd)
 shift
 n=1
