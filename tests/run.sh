@@ -19,7 +19,8 @@ for _ in $(seq 1800); do
   sleep 1
 done
 for _ in 1 2 3 4 5; do kill -0 "$run" 2>/dev/null && sleep 1; done
-pkill -f "$out/xunit.console.exe" 2>/dev/null
+pkill -9 -f "^mono --debug $out/xunit.console.exe" 2>/dev/null
+wait "$run" # xvfb-run then stops its Xvfb
 grep -v '^ *at \|^$' "$log"
 total=$(grep -o 'Total: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')
 failed=$(grep -o 'Failed: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')
