@@ -8,6 +8,8 @@ Public Class frmTLG0404
     ''' <remarks></remarks>
     Private Sub frmTLG0404_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         FlgWrite = 0
+        ' The closed dialog is kept: its timer would otherwise go on taking the main window's messages.
+        TimerMsg.Enabled = False
     End Sub
 
     Private Sub frmTLG0404_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

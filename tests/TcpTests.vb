@@ -113,6 +113,8 @@ Public Class TcpTests
                 SuUI(Sub() Tasto(tlg(), Keys.F3))
                 Assert.True(d.Scritto(2, 40002, 25))
                 SuUI(Sub() tlg().btnAnnulla.PerformClick())
+                ' Closed, it no longer takes the messages that stopping the main window shows.
+                Assert.False(SuUI(Function() VelteRa.My.MyProject.Forms.frmTLG0404.TimerMsg.Enabled))
             Finally
                 SuUI(Sub()
                          Guardia.Gestione = Nothing

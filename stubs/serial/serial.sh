@@ -25,4 +25,4 @@ n=$((n - 1)); while [ $n -ge 1 ]; do
     [ -e "$dir/COM$n" ] || { echo "COM$n was not created" >&2; exit 1; }; n=$((n - 1))
 done
 echo "start the program with:"
-echo "  cd '$dir' && LD_PRELOAD='$lib' LC_ALL=en_US.ISO-8859-1 mono VelteRa.exe"
+echo "  cd '$dir' && LD_PRELOAD='$lib' MONO_IOMAP=all LC_ALL=en_US.ISO-8859-1 mono VelteRa.exe"
