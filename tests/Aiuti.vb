@@ -134,8 +134,7 @@ Friend Module Aiuti
                  Guardia.Visti.Clear()
                  Tasto(Principale, Keys.F4)
              End Sub)
-        Assert.True(Attendi(Function() Offline() IsNot Nothing AndAlso Guardia.Visti.Contains("frmOffline:Offline")),
-                    SuUI(Function() String.Format("close {0} thread {1} timer {2} msg {3} seen {4} forms {5}", FlgClose, ThreadTx.ThreadState, Principale.TimerTesti.Enabled, Fase_Messaggio, String.Join(",", Guardia.Visti), String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & If(f.Visible, "+", "-"))))))
+        Assert.True(Attendi(Function() Offline() IsNot Nothing AndAlso Guardia.Visti.Contains("frmOffline:Offline")))
         Return SuUI(Function() New List(Of String)(Guardia.Visti))
     End Function
 
