@@ -17,7 +17,7 @@ Module Funzioni_Programma
     ''' needs at least 129 non-empty lines. A missing entry throws into the Catch.
     ''' </summary>
     Public Sub AggiornaLingua(ByVal FlgAvvio As Boolean)
-        ' While FlgOnLoad is set, Polling sends no requests. The Finally clears it.
+        ' While FlgOnLoad is set, Polling sends no requests. The Finally, or a missing file, clears it.
         FlgOnLoad = True
         Dim PathStringa As String
         Select Case My.Settings.LinguaPC
@@ -34,6 +34,7 @@ Module Funzioni_Programma
 
         If Not File.Exists(PathStringa) Then
             MessageBox.Show("The file '" & PathStringa & "' does not exists! ", "File Not Found!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            FlgOnLoad = False
             Exit Sub
         End If
 
@@ -48,16 +49,18 @@ Module Funzioni_Programma
             CntRidondante = 0
             CntTestoServizi = 0
 
-            ResourcesLang = New Dictionary(Of Integer, String)
+            ' The polling thread goes on reading the old texts until the new ones are complete.
+            Dim NuoveRisorse As New Dictionary(Of Integer, String)
 
-            ResourcesLang.Clear()
+            NuoveRisorse.Clear()
             Do While Not srLanguage.EndOfStream
                 TestoRiga = srLanguage.ReadLine
                 If TestoRiga.Length > 0 Then
-                    ResourcesLang(CntTestoServizi) = TestoRiga
+                    NuoveRisorse(CntTestoServizi) = TestoRiga
                     CntTestoServizi += 1
                 End If
             Loop
+            ResourcesLang = NuoveRisorse
 
             With My.Forms.frmMain
                 Select Case My.Settings.LinguaPC
@@ -145,11 +148,14 @@ Module Funzioni_Programma
 
     ''' <summary>
     ''' Image.FromFile for AggiornaIcone's paths: their backslashes become this system's separator,
-    ''' so the icons load on Mono (where the path reaches libgdiplus as it is) as on Windows.
+    ''' so the icons load on Mono (where the path reaches libgdiplus as it is) as on Windows. It returns
+    ''' a copy, so the file is not left locked.
     ''' </summary>
     Private Class Image
         Public Shared Function FromFile(ByVal Percorso As String) As System.Drawing.Image
-            Return System.Drawing.Image.FromFile(Percorso.Replace("\"c, Path.DirectorySeparatorChar))
+            Using Immagine As System.Drawing.Image = System.Drawing.Image.FromFile(Percorso.Replace("\"c, Path.DirectorySeparatorChar))
+                Return New Bitmap(Immagine)
+            End Using
         End Function
     End Class
 
@@ -798,8 +804,8 @@ Module Funzioni_Programma
 
     ''' <summary>
     ''' i is a row index passed through CheckDataAddr, unless FlgAutoCal is set or i is one of the
-    ''' four fixed addresses, which are used as given. When CntErrRW reaches 3 and no cancel is
-    ''' pending, it sets FlgClose, which ends Polling's loop, and returns False.
+    ''' four fixed addresses, which are used as given. When all four attempts fail and no cancel
+    ''' is pending, it sets FlgClose, which ends Polling's loop, and returns False.
     ''' </summary>
     Public Function Scrivi(ByVal i As Integer, ByVal Val As String, ByVal COM_Used As Byte, ByVal FlgAutoCal As Boolean, ByVal SlaveSelected As Integer) As Boolean
         Dim CntErrRW As Integer = 0
@@ -822,7 +828,7 @@ Module Funzioni_Programma
             End If
         Next
 
-        If ((CntErrRW >= 3) And Not FlgAnnulla) Then
+        If ((CntErrRW > 3) And Not FlgAnnulla) Then
             Fase_Messaggio = ResourcesLang.Item(70)
             Fase_Titolo = ResourcesLang.Item(22)
             FlgOK = False
@@ -1212,10 +1218,13 @@ Module Funzioni_Programma
                 Do While ServerStream.DataAvailable
                     Dim TmpRead As Integer = ServerStream.ReadByte
                     If My.Settings.Protocollo = 0 Then
-                        ' Kernel bytes are kept as characters so the Chr(3) search works. Modbus
+                        ' Kernel bytes are kept as characters so the Chr(3) search works. IEC101
+                        ' bytes are decoded as AttesaRS232Stringa decodes them, for FasiIEC. Modbus
                         ' bytes are kept as two hex digits each, which is why TCP reply lengths
                         ' are doubled.
                         tmp = tmp & ChrW(TmpRead)
+                    ElseIf My.Settings.Protocollo = 2 Then
+                        tmp = tmp & Encoding.Default.GetString({CByte(TmpRead)})
                     Else
                         tmp = tmp & Hex(TmpRead).PadLeft(2, "0")
                     End If

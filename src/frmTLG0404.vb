@@ -15,11 +15,11 @@ Public Class frmTLG0404
     Private Sub frmTLG0404_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F1
-                btnOn_Click(sender, e)
+                If btnON.Enabled Then btnOn_Click(sender, e)
             Case Keys.F2
-                btnOFF_Click(sender, e)
+                If btnOFF.Enabled Then btnOFF_Click(sender, e)
             Case Keys.F3
-                btnNewVal_Click(sender, e)
+                If btnNewVal.Enabled Then btnNewVal_Click(sender, e)
             Case Else
         End Select
     End Sub

@@ -8,6 +8,15 @@ Public Class DatiTests
 
     <Fact>
     Public Sub Lingua_DalMenuPrincipaleEDallOffline()
+        ' A missing language file is reported, and the reload it starts still ends.
+        Dim polacco As String = IO.Path.Combine(WorkDirectory, "Languages", "Polacco.txt")
+        IO.File.Move(polacco, polacco & ".via")
+        Try
+            Assert.Equal({"MessageBoxForm:File Not Found!"}, Finestre(Sub() Principale.tsmPolacco.PerformClick()))
+            Assert.False(FlgOnLoad)
+        Finally
+            IO.File.Move(polacco & ".via", polacco)
+        End Try
         Dim visti As List(Of String) = Finestre(Sub()
                                                     Principale.tsmItaliano.PerformClick()
                                                     Assert.Equal(Testo("Italiano.txt", 95), Principale.btnStampa.Text)

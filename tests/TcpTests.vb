@@ -1,4 +1,4 @@
-' Online jobs over TCP against the device stand-in: Kernel and Modbus TCP (jobs 5-8, 10-14).
+' Online jobs over TCP against the device stand-in: Kernel, Modbus TCP and IEC101 (jobs 5-8, 10-14).
 Public Class TcpTests
 
     Private Const REG_KERNEL As String = "1 3 5" & vbLf & "1 6 3" & vbLf & "1 256 1200" & vbLf & "1 257 65535" & vbLf &
@@ -112,6 +112,13 @@ Public Class TcpTests
                 Assert.True(d.Scritto(2, 40001, 44033))
                 SuUI(Sub() Tasto(tlg(), Keys.F3))
                 Assert.True(d.Scritto(2, 40002, 25))
+                ' Address 1 reads inputs 0000: ON and OFF are disabled, and so is F1.
+                SuUI(Sub() tlg().cmbIndirizzi.SelectedIndex = 0)
+                Assert.True(Attendi(Function() tlg().lblValInp.Text = "0000" AndAlso Not tlg().btnON.Enabled))
+                Assert.Equal(4, SuUI(Function()
+                                         Tasto(tlg(), Keys.F1)
+                                         Return FlgWrite
+                                     End Function))
                 SuUI(Sub() tlg().btnAnnulla.PerformClick())
                 ' Closed, it no longer takes the messages that stopping the main window shows.
                 Assert.False(SuUI(Function() VelteRa.My.MyProject.Forms.frmTLG0404.TimerMsg.Enabled))
@@ -120,6 +127,21 @@ Public Class TcpTests
                          Guardia.Gestione = Nothing
                          Application.OpenForms.OfType(Of frmTLG0404).FirstOrDefault()?.btnAnnulla.PerformClick()
                      End Sub)
+                Ferma()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Iec101Tcp_FasiFinoAiDatiDiClasse2()
+        ' 384 is 0180 hex: its low byte 80 is a Windows-1252 character, as on the serial line.
+        Dim valori As String = String.Join(vbLf, Enumerable.Range(1, 18).Select(Function(k) "1 " & k & " " & If(k = 3, 384, 100 + k)))
+        Using d As New Dispositivo("iec101", valori, "8")
+            Online(2, d.Porta)
+            Try
+                Vista(Keys.F6)
+                Assert.True(Mostra("101", "384", "104"))
+            Finally
                 Ferma()
             End Try
         End Using
