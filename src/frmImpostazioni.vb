@@ -317,10 +317,10 @@ Public Class frmImpostazioni
 
             If ch.Text <> String.Empty Then
                 ' Text that is not a number, such as a Ctrl+V paste of letters, or a value beyond
-                ' Int32 makes Convert throw, and the catch shows the error. Writing ch.Text raises
+                ' Int64 makes Convert throw, and the catch shows the error. Writing ch.Text raises
                 ' TextChanged again, and that second pass stops because the value now equals
                 ' MaxVal.
-                If Convert.ToInt32(ch.Text) > MaxVal Then
+                If Convert.ToInt64(ch.Text) > MaxVal Then
                     ch.Text = MaxVal.ToString
                 End If
             End If

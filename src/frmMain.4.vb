@@ -317,7 +317,7 @@ Partial Public Class frmMain
         Else
             ' vuole ridurre il gruppo dalla posizione inferiore
             MainSplitContainerVertical.FixedPanel = FixedPanel.None
-            MainSplitContainerVertical.IsSplitterFixed = True
+            MainSplitContainerVertical.IsSplitterFixed = False
 
             ' imposta il pannello inferiore in modo che non possa
             ' essere ridotto ad una dimensione troppo piccola

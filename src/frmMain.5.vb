@@ -33,8 +33,8 @@ Partial Public Class frmMain
             Ret = _SaveFileDialog.ShowDialog()
 
             If Ret = Windows.Forms.DialogResult.OK Then
-                ' SaveFile with only a path writes RTF, whatever extension was chosen.
-                rtbLogSeriale.SaveFile(_SaveFileDialog.FileName)
+                ' The text file filter saves plain text; All files saves RTF.
+                rtbLogSeriale.SaveFile(_SaveFileDialog.FileName, If(_SaveFileDialog.FilterIndex = 1, RichTextBoxStreamType.PlainText, RichTextBoxStreamType.RichText))
                 MessageBox.Show(ResourcesLang(59), ResourcesLang(101), MessageBoxButtons.OK, MessageBoxIcon.Information)      ' Inf. Salvataggio
             End If
 
@@ -303,20 +303,20 @@ Partial Public Class frmMain
                                 Else
                                     If Not ValueDATA(idx).Contains("Error") Then
 
-                                        Dim VAL, Stringa As String, Num As Integer
+                                        Dim VAL, Stringa As String, Num As Long
                                         Stringa = String.Empty
                                         ' Rows 6 and 7 together hold one 32-bit energy value, with
                                         ' row 7 as the high word and row 6 as the low word. For
                                         ' example, 7 = 1 and 6 = 500 gives "0001" & "01F4" =
                                         ' 66036. Row 6 shows it divided by 1000 (66.036), while
-                                        ' row 7 shows 66036. A high word of 8000 hex or more makes
-                                        ' Convert.ToInt32 return a negative Integer.
+                                        ' row 7 shows 66036. A high word of 8000 hex or more gives
+                                        ' a value above Int32.MaxValue, shown less Int32.MaxValue.
                                         If CheckedButtonName = "CheckButtonParametri" AndAlso (idx = 6 OrElse idx = 7) AndAlso _
                                            ValueDATA(6) <> String.Empty AndAlso ValueDATA(7) <> String.Empty AndAlso Not ValueDATA(6).Contains("Error") AndAlso Not ValueDATA(7).Contains("Error") Then  ' Energia
                                             VAL = Hex(ValueDATA(6)).PadLeft(4, "0")
                                             Dim VAL2 As String = Hex(ValueDATA(7)).PadLeft(4, "0")
 
-                                            Num = Convert.ToInt32(VAL2 & VAL, 16)
+                                            Num = Convert.ToInt64(VAL2 & VAL, 16)
 
                                             If Num > Int32.MaxValue Then
                                                 Stringa = CType(Num - Int32.MaxValue, Integer).ToString

@@ -74,7 +74,7 @@ Partial Public Class frmMain
             If MyNumericText.Text = String.Empty Then Return
             Valore = 65535
             If MyNumericText.Text <> String.Empty AndAlso
-                Convert.ToInt32(MyNumericText.Text) > Valore Then
+                Convert.ToInt64(MyNumericText.Text) > Valore Then
                 ' For example, "70000" becomes "65535".
                 MyNumericText.Text = Valore.ToString()
             End If
