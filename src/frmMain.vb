@@ -1,580 +1,736 @@
-Imports System.IO.Ports
 Imports System.Threading
-Imports STLibrary
-Imports System.ComponentModel
-Imports Microsoft.Win32
+Imports System.IO.Ports
+Imports System.IO
+Imports System.Data.OleDb
+Imports System.Runtime.InteropServices
 Imports ComponentFactory.Krypton.Toolkit
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmMain
     Inherits KryptonForm
 
-#Region " Windows Form Designer generated code "
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-    'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
-
-    ''' <summary>
-    ''' These are Windows Forms timers, so their Tick handlers run on the UI thread and may
-    ''' update controls directly. A Tick that takes longer than the interval delays the next one
-    ''' instead of overlapping it.
-    ''' </summary>
-    Friend WithEvents TimerTesti As System.Windows.Forms.Timer
-    ''' <summary>
-    ''' KryptonManager settings such as the global palette apply to every Krypton control in the
-    ''' application, not just this form.
-    ''' </summary>
-    Friend WithEvents VelteRa_Manager As ComponentFactory.Krypton.Toolkit.KryptonManager
-    Friend WithEvents ToolTipHelp As System.Windows.Forms.ToolTip
-    Friend WithEvents TreeViewStruttura As System.Windows.Forms.TreeView
-    Friend WithEvents PanelPrincipale As ComponentFactory.Krypton.Toolkit.KryptonPanel
-    Friend WithEvents ImageListIcone32x32 As System.Windows.Forms.ImageList
-    Friend WithEvents GroupLeft As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-    Friend WithEvents GroupRightBottom As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-    Friend WithEvents SplitContainerMain As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
-    Friend WithEvents MenuStripMain As MenuStrip
-    Friend WithEvents tsmFile As ToolStripMenuItem
-    Friend WithEvents tsmEsci As ToolStripMenuItem
-    Friend WithEvents tsmOpzioni As ToolStripMenuItem
-    Friend WithEvents tsmTema As ToolStripMenuItem
-    Friend WithEvents tsmTemaOffice2010Blue As ToolStripMenuItem
-    Friend WithEvents tsmTemaOffice2010Silver As ToolStripMenuItem
-    Friend WithEvents tsmTemaOffice2010Black As ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator54 As ToolStripSeparator
-    Friend WithEvents tsmTemaSparkleOrange As ToolStripMenuItem
-    Friend WithEvents tsmTemaSparklePurple As ToolStripMenuItem
-    Friend WithEvents tsmTemaSparkleBlue As ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator55 As ToolStripSeparator
-    Friend WithEvents tsmTemaProfessionalSystem As ToolStripMenuItem
-    Friend WithEvents tsmTemaProfessionalOffice2003 As ToolStripMenuItem
-    Friend WithEvents tsmLinguaPC As ToolStripMenuItem
-    Friend WithEvents tsmItaliano As ToolStripMenuItem
-    Friend WithEvents tsmInglese As ToolStripMenuItem
-    Friend WithEvents tsmPolacco As ToolStripMenuItem
-    Friend WithEvents tsmTedesco As ToolStripMenuItem
-    Friend WithEvents tsmIcone As ToolStripMenuItem
-    Friend WithEvents tscIcone As ToolStripComboBox
-    Friend WithEvents tsmQuestion As ToolStripMenuItem
-    Friend WithEvents tsmHelp As ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator45 As ToolStripSeparator
-    Friend WithEvents tsmInfo As ToolStripMenuItem
-    Friend WithEvents tssLabelStato As ToolStripStatusLabel
-    Friend WithEvents ToolStripStatusLabel13 As ToolStripStatusLabel
-    Friend WithEvents tssLabelFlag As ToolStripStatusLabel
-    Friend WithEvents ToolStripStatusLabel15 As ToolStripStatusLabel
-    Friend WithEvents tssIcone As ToolStripStatusLabel
-    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
-    Friend WithEvents tssTema As ToolStripStatusLabel
-    Friend WithEvents ToolStripStatusLabel2 As ToolStripStatusLabel
-    Friend WithEvents tssLabelCOM As ToolStripStatusLabel
-    Friend WithEvents btnAnnulla As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Friend WithEvents tsmVisualizza As ToolStripMenuItem
-    Friend WithEvents tsmStruttura As ToolStripMenuItem
-    Friend WithEvents tsmParametri As ToolStripMenuItem
-    Friend WithEvents MainSplitContainerHorizontal As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
-    Friend WithEvents CheckButtonGuadagnoCurr As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
-    Friend WithEvents CheckButtonOffsetCurr As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
-    Friend WithEvents CheckButtonRMSCurr As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
-    Friend WithEvents CheckButtonParametri As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
-    Friend WithEvents CheckButtonInstCurr As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
-    ''' <summary>
-    ''' A KryptonCheckSet links its member check buttons so that checking one unchecks the
-    ''' others. Adding or removing a view button therefore also means updating the set's
-    ''' membership.
-    ''' </summary>
-    Friend WithEvents CheckSet As ComponentFactory.Krypton.Toolkit.KryptonCheckSet
-    Friend WithEvents btnStampa As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Friend WithEvents btnResetCOM As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Friend WithEvents lblUdmTemp As ComponentFactory.Krypton.Toolkit.KryptonLabel
-    Friend WithEvents lblTemperature As ComponentFactory.Krypton.Toolkit.KryptonLabel
-    Friend WithEvents txtTemperature As ComponentFactory.Krypton.Toolkit.KryptonTextBox
-    Friend WithEvents CheckButtonStatoFusibili As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
-    Friend WithEvents buttonSpecLog As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-    Friend WithEvents buttonSpecTabella As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-    Friend WithEvents dgvSlave As ComponentFactory.Krypton.Toolkit.KryptonDataGridView
-    Friend WithEvents ColAddr As DataGridViewTextBoxColumn
-    Friend WithEvents ColSimbolico As DataGridViewTextBoxColumn
-    Friend WithEvents ColTipo As DataGridViewTextBoxColumn
-    Friend WithEvents ColDimensione As DataGridViewTextBoxColumn
-    ''' <summary>
-    ''' A button column raises no Click event of its own. Clicks arrive through the grid's cell
-    ''' events, where a header click gives a RowIndex of -1 and must be ignored.
-    ''' </summary>
-    Friend WithEvents ColScriviValore As DataGridViewButtonColumn
-    Friend WithEvents btnPause As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Friend WithEvents btnClear As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Friend WithEvents btnSave As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Friend WithEvents TimerIEC As System.Windows.Forms.Timer
-    Friend WithEvents lblInputs As System.Windows.Forms.Label
-    Friend WithEvents lblValInputs As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Like every control here, this box may only be changed on the UI thread. Text coming from
-    ''' another thread has to be marshalled with Invoke or BeginInvoke first.
-    ''' </summary>
-    Friend WithEvents rtbLogSeriale As System.Windows.Forms.RichTextBox
-    Friend WithEvents TimerLog As System.Windows.Forms.Timer
-    Friend WithEvents tsmCambiaParità As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents tsmAbilitazioneScrittura As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents CheckButtonInfoScheda As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
-    Friend WithEvents CheckButtonUserMemory As ComponentFactory.Krypton.Toolkit.KryptonCheckButton
-    Friend WithEvents tsmSogliaCorrente As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents tsmSogliaTensione As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TreeSplitContainerVertical As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
-    Friend WithEvents PictureBoxLogo As System.Windows.Forms.PictureBox
-    Friend WithEvents dgvInputs As ComponentFactory.Krypton.Toolkit.KryptonDataGridView
-    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ColCOM As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents tsmCalibrazioneCorrenti As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents tsmGestioneTLG0404 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-
-    'NOTE: The following procedure is required by the Windows Form Designer
-    <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponent()
-        Me.components = New System.ComponentModel.Container()
-        Me.TimerTesti = New System.Windows.Forms.Timer(Me.components)
-        Me.TimerLog = New System.Windows.Forms.Timer(Me.components)
-        Me.TimerIEC = New System.Windows.Forms.Timer(Me.components)
-        Me.VelteRa_Manager = New ComponentFactory.Krypton.Toolkit.KryptonManager(Me.components)
-        Me.ToolTipHelp = New System.Windows.Forms.ToolTip(Me.components)
-        Me.ImageListIcone32x32 = New System.Windows.Forms.ImageList(Me.components)
-        Me.CheckSet = New ComponentFactory.Krypton.Toolkit.KryptonCheckSet(Me.components)
-        Me.MenuStripMain = New System.Windows.Forms.MenuStrip()
-        Me.tsmFile = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmSogliaCorrente = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmSogliaTensione = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
-        Me.tsmCambiaParità = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.tsmAbilitazioneScrittura = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
-        Me.tsmCalibrazioneCorrenti = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
-        Me.tsmGestioneTLG0404 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
-        Me.tsmEsci = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmVisualizza = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmStruttura = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmParametri = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmOpzioni = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmTema = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmTemaOffice2010Blue = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmTemaOffice2010Silver = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmTemaOffice2010Black = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripSeparator54 = New System.Windows.Forms.ToolStripSeparator()
-        Me.tsmTemaSparkleOrange = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmTemaSparklePurple = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmTemaSparkleBlue = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripSeparator55 = New System.Windows.Forms.ToolStripSeparator()
-        Me.tsmTemaProfessionalSystem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmTemaProfessionalOffice2003 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmLinguaPC = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmItaliano = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmInglese = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmPolacco = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmTedesco = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmIcone = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tscIcone = New System.Windows.Forms.ToolStripComboBox()
-        Me.tsmQuestion = New System.Windows.Forms.ToolStripMenuItem()
-        Me.tsmHelp = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripSeparator45 = New System.Windows.Forms.ToolStripSeparator()
-        Me.tsmInfo = New System.Windows.Forms.ToolStripMenuItem()
-        Me.StatusStrip = New System.Windows.Forms.StatusStrip()
-        Me.tssLabelStato = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.ToolStripStatusLabel13 = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.tssLabelFlag = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.ToolStripStatusLabel15 = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.tssIcone = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.tssTema = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.ToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.tssLabelCOM = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.PanelPrincipale = New ComponentFactory.Krypton.Toolkit.KryptonPanel()
-        Me.btnAnnulla = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.btnStampa = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.btnResetCOM = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.lblTemperature = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
-        Me.txtTemperature = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
-        Me.lblUdmTemp = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
-        Me.PictureBoxLogo = New System.Windows.Forms.PictureBox()
-        Me.MainSplitContainerHorizontal = New ComponentFactory.Krypton.Toolkit.KryptonSplitContainer()
-        Me.GroupLeft = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
-        Me.buttonSpecLeftRight = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.TreeSplitContainerVertical = New ComponentFactory.Krypton.Toolkit.KryptonSplitContainer()
-        Me.TreeViewStruttura = New System.Windows.Forms.TreeView()
-        Me.dgvInputs = New ComponentFactory.Krypton.Toolkit.KryptonDataGridView()
-        Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ColCOM = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.MainSplitContainerVertical = New ComponentFactory.Krypton.Toolkit.KryptonSplitContainer()
-        Me.GroupRightTop = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
-        Me.CheckButtonInstCurr = New ComponentFactory.Krypton.Toolkit.KryptonCheckButton()
-        Me.CheckButtonRMSCurr = New ComponentFactory.Krypton.Toolkit.KryptonCheckButton()
-        Me.CheckButtonGuadagnoCurr = New ComponentFactory.Krypton.Toolkit.KryptonCheckButton()
-        Me.CheckButtonOffsetCurr = New ComponentFactory.Krypton.Toolkit.KryptonCheckButton()
-        Me.CheckButtonParametri = New ComponentFactory.Krypton.Toolkit.KryptonCheckButton()
-        Me.CheckButtonStatoFusibili = New ComponentFactory.Krypton.Toolkit.KryptonCheckButton()
-        Me.CheckButtonUserMemory = New ComponentFactory.Krypton.Toolkit.KryptonCheckButton()
-        Me.CheckButtonInfoScheda = New ComponentFactory.Krypton.Toolkit.KryptonCheckButton()
-        Me.lblInputs = New System.Windows.Forms.Label()
-        Me.lblValInputs = New System.Windows.Forms.Label()
-        Me.GroupRightBottom = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
-        Me.buttonSpecUpDown = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.buttonSpecLog = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.buttonSpecTabella = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup()
-        Me.btnSave = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.btnClear = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.btnPause = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.dgvSlave = New ComponentFactory.Krypton.Toolkit.KryptonDataGridView()
-        Me.ColAddr = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ColSimbolico = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ColTipo = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ColDimensione = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ColScriviValore = New System.Windows.Forms.DataGridViewButtonColumn()
-        Me.rtbLogSeriale = New System.Windows.Forms.RichTextBox()
-        Me.MenuStripMain.SuspendLayout()
-        Me.StatusStrip.SuspendLayout()
-        Me.PanelPrincipale.SuspendLayout()
-        Me.SuspendLayout()
-        '
-        'TimerTesti, TimerLog, TimerIEC (TimerIEC counts the IEC101 refresh down in seconds)
-        '
-        Me.TimerTesti.Interval = 250
-        Me.TimerLog.Interval = 50
-        Me.TimerIEC.Interval = 1000
-        '
-        'ImageListIcone32x32
-        '
-        Me.ImageListIcone32x32.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
-        Me.ImageListIcone32x32.ImageSize = New System.Drawing.Size(32, 32)
-        '
-        'MenuStripMain
-        '
-        Me.MenuStripMain.ImageScalingSize = New System.Drawing.Size(32, 32)
-        Me.MenuStripMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmFile, Me.tsmVisualizza, Me.tsmOpzioni, Me.tsmQuestion})
-        Me.MenuStripMain.Name = "MenuStripMain"
-        Me.tsmFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmSogliaCorrente, Me.tsmSogliaTensione, Me.ToolStripSeparator3, Me.tsmCambiaParità, Me.ToolStripSeparator1, Me.tsmAbilitazioneScrittura, Me.ToolStripSeparator2, Me.tsmCalibrazioneCorrenti, Me.ToolStripSeparator4, Me.tsmGestioneTLG0404, Me.ToolStripSeparator5, Me.tsmEsci})
-        Me.tsmFile.Name = "tsmFile"
-        Me.tsmFile.Text = "&File"
-        Me.tsmSogliaCorrente.Name = "tsmSogliaCorrente"
-        Me.tsmSogliaTensione.Name = "tsmSogliaTensione"
-        Me.tsmCambiaParità.Name = "tsmCambiaParità"
-        Me.tsmAbilitazioneScrittura.Name = "tsmAbilitazioneScrittura"
-        Me.tsmCalibrazioneCorrenti.Name = "tsmCalibrazioneCorrenti"
-        Me.tsmGestioneTLG0404.Name = "tsmGestioneTLG0404"
-        Me.tsmEsci.Name = "tsmEsci"
-        Me.tsmVisualizza.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmStruttura, Me.tsmParametri})
-        Me.tsmVisualizza.Name = "tsmVisualizza"
-        Me.tsmStruttura.Checked = True
-        Me.tsmStruttura.Name = "tsmStruttura"
-        Me.tsmParametri.Checked = True
-        Me.tsmParametri.Name = "tsmParametri"
-        Me.tsmOpzioni.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmTema, Me.tsmLinguaPC, Me.tsmIcone})
-        Me.tsmOpzioni.Name = "tsmOpzioni"
-        Me.tsmTema.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmTemaOffice2010Blue, Me.tsmTemaOffice2010Silver, Me.tsmTemaOffice2010Black, Me.ToolStripSeparator54, Me.tsmTemaSparkleOrange, Me.tsmTemaSparklePurple, Me.tsmTemaSparkleBlue, Me.ToolStripSeparator55, Me.tsmTemaProfessionalSystem, Me.tsmTemaProfessionalOffice2003})
-        Me.tsmTema.Name = "tsmTema"
-        Me.tsmTemaOffice2010Blue.Name = "tsmTemaOffice2010Blue"
-        Me.tsmTemaOffice2010Silver.Name = "tsmTemaOffice2010Silver"
-        Me.tsmTemaOffice2010Black.Name = "tsmTemaOffice2010Black"
-        Me.tsmTemaSparkleOrange.Name = "tsmTemaSparkleOrange"
-        Me.tsmTemaSparklePurple.Name = "tsmTemaSparklePurple"
-        Me.tsmTemaSparkleBlue.Name = "tsmTemaSparkleBlue"
-        Me.tsmTemaProfessionalSystem.Name = "tsmTemaProfessionalSystem"
-        Me.tsmTemaProfessionalOffice2003.Name = "tsmTemaProfessionalOffice2003"
-        Me.tsmLinguaPC.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmItaliano, Me.tsmInglese, Me.tsmPolacco, Me.tsmTedesco})
-        Me.tsmLinguaPC.Name = "tsmLinguaPC"
-        Me.tsmItaliano.Name = "tsmItaliano"
-        Me.tsmItaliano.Tag = "0"
-        Me.tsmInglese.Name = "tsmInglese"
-        Me.tsmInglese.Tag = "1"
-        Me.tsmPolacco.Name = "tsmPolacco"
-        Me.tsmPolacco.Tag = "2"
-        Me.tsmTedesco.Name = "tsmTedesco"
-        Me.tsmTedesco.Tag = "3"
-        Me.tsmIcone.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tscIcone})
-        Me.tsmIcone.Name = "tsmIcone"
-        Me.tscIcone.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.tscIcone.Name = "tscIcone"
-        Me.tsmQuestion.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmHelp, Me.ToolStripSeparator45, Me.tsmInfo})
-        Me.tsmQuestion.Name = "tsmQuestion"
-        Me.tsmQuestion.Text = "&?"
-        Me.tsmHelp.Name = "tsmHelp"
-        Me.tsmInfo.Name = "tsmInfo"
-        '
-        'StatusStrip
-        '
-        Me.StatusStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tssLabelStato, Me.ToolStripStatusLabel13, Me.tssLabelFlag, Me.ToolStripStatusLabel15, Me.tssIcone, Me.ToolStripStatusLabel1, Me.tssTema, Me.ToolStripStatusLabel2, Me.tssLabelCOM})
-        Me.StatusStrip.Name = "StatusStrip"
-        Me.tssLabelStato.Name = "tssLabelStato"
-        Me.tssLabelStato.Spring = True
-        Me.tssLabelStato.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ToolStripStatusLabel13.Text = "|"
-        Me.tssLabelFlag.Name = "tssLabelFlag"
-        Me.ToolStripStatusLabel15.Text = "|"
-        Me.tssIcone.Name = "tssIcone"
-        Me.ToolStripStatusLabel1.Text = "|"
-        Me.tssTema.Name = "tssTema"
-        Me.ToolStripStatusLabel2.Text = "|"
-        Me.tssLabelCOM.Name = "tssLabelCOM"
-        '
-        'PanelPrincipale: the stop, print and reset buttons and the temperature box above the split view
-        '
-        Me.PanelPrincipale.Controls.Add(Me.MainSplitContainerHorizontal)
-        Me.PanelPrincipale.Controls.Add(Me.btnAnnulla)
-        Me.PanelPrincipale.Controls.Add(Me.btnStampa)
-        Me.PanelPrincipale.Controls.Add(Me.btnResetCOM)
-        Me.PanelPrincipale.Controls.Add(Me.lblTemperature)
-        Me.PanelPrincipale.Controls.Add(Me.txtTemperature)
-        Me.PanelPrincipale.Controls.Add(Me.lblUdmTemp)
-        Me.PanelPrincipale.Controls.Add(Me.PictureBoxLogo)
-        Me.PanelPrincipale.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PanelPrincipale.Name = "PanelPrincipale"
-        Me.PanelPrincipale.Padding = New System.Windows.Forms.Padding(0, 56, 0, 0)
-        Me.btnAnnulla.Location = New System.Drawing.Point(8, 6)
-        Me.btnAnnulla.Name = "btnAnnulla"
-        Me.btnAnnulla.Size = New System.Drawing.Size(150, 44)
-        Me.btnAnnulla.Values.Text = "Stop [F4]"
-        Me.btnStampa.Location = New System.Drawing.Point(166, 6)
-        Me.btnStampa.Name = "btnStampa"
-        Me.btnStampa.Size = New System.Drawing.Size(150, 44)
-        Me.btnResetCOM.Location = New System.Drawing.Point(324, 6)
-        Me.btnResetCOM.Name = "btnResetCOM"
-        Me.btnResetCOM.Size = New System.Drawing.Size(150, 44)
-        Me.btnResetCOM.Values.Text = "Reset COM [F2]"
-        Me.btnResetCOM.Visible = False
-        Me.lblTemperature.AutoSize = False
-        Me.lblTemperature.Location = New System.Drawing.Point(490, 16)
-        Me.lblTemperature.Name = "lblTemperature"
-        Me.lblTemperature.Size = New System.Drawing.Size(130, 24)
-        Me.lblTemperature.StateCommon.ShortText.TextH = ComponentFactory.Krypton.Toolkit.PaletteRelativeAlign.Far
-        Me.txtTemperature.Location = New System.Drawing.Point(624, 16)
-        Me.txtTemperature.MaxLength = 3
-        Me.txtTemperature.Name = "txtTemperature"
-        Me.txtTemperature.Size = New System.Drawing.Size(50, 24)
-        Me.txtTemperature.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.lblUdmTemp.Location = New System.Drawing.Point(678, 18)
-        Me.lblUdmTemp.Name = "lblUdmTemp"
-        Me.lblUdmTemp.Values.Text = "^C"
-        Me.PictureBoxLogo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.PictureBoxLogo.Image = My.Resources.Connect32
-        Me.PictureBoxLogo.Location = New System.Drawing.Point(1108, 6)
-        Me.PictureBoxLogo.Name = "PictureBoxLogo"
-        Me.PictureBoxLogo.Size = New System.Drawing.Size(44, 44)
-        Me.PictureBoxLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        '
-        'MainSplitContainerHorizontal: structure on the left, readings on the right (shown while online)
-        '
-        Me.MainSplitContainerHorizontal.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MainSplitContainerHorizontal.Name = "MainSplitContainerHorizontal"
-        Me.MainSplitContainerHorizontal.Panel1.Controls.Add(Me.GroupLeft)
-        Me.MainSplitContainerHorizontal.Panel2.Controls.Add(Me.MainSplitContainerVertical)
-        Me.MainSplitContainerHorizontal.Size = New System.Drawing.Size(1160, 640)
-        Me.MainSplitContainerHorizontal.SplitterDistance = 320
-        Me.MainSplitContainerHorizontal.Panel1MinSize = 100
-        Me.MainSplitContainerHorizontal.Visible = False
-        '
-        'GroupLeft
-        '
-        Me.GroupLeft.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup() {Me.buttonSpecLeftRight})
-        Me.GroupLeft.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GroupLeft.Name = "GroupLeft"
-        Me.GroupLeft.Panel.Controls.Add(Me.TreeSplitContainerVertical)
-        Me.buttonSpecLeftRight.Text = "<>"
-        Me.TreeSplitContainerVertical.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.TreeSplitContainerVertical.Name = "TreeSplitContainerVertical"
-        Me.TreeSplitContainerVertical.Orientation = System.Windows.Forms.Orientation.Horizontal
-        Me.TreeSplitContainerVertical.Panel1.Controls.Add(Me.TreeViewStruttura)
-        Me.TreeSplitContainerVertical.Panel2.Controls.Add(Me.dgvInputs)
-        Me.TreeSplitContainerVertical.Size = New System.Drawing.Size(320, 610)
-        Me.TreeSplitContainerVertical.SplitterDistance = 500
-        Me.TreeViewStruttura.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.TreeViewStruttura.HideSelection = False
-        Me.TreeViewStruttura.ImageIndex = 0
-        Me.TreeViewStruttura.ImageList = Me.ImageListIcone32x32
-        Me.TreeViewStruttura.Name = "TreeViewStruttura"
-        Me.TreeViewStruttura.SelectedImageIndex = 1
-        '
-        'dgvInputs: the line and inputs of each slave in multidrop
-        '
-        Me.dgvInputs.AllowUserToAddRows = False
-        Me.dgvInputs.AllowUserToDeleteRows = False
-        Me.dgvInputs.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
-        Me.dgvInputs.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.ColCOM, Me.DataGridViewTextBoxColumn2})
-        Me.dgvInputs.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvInputs.Name = "dgvInputs"
-        Me.dgvInputs.ReadOnly = True
-        Me.dgvInputs.RowHeadersVisible = False
-        Me.dgvInputs.Visible = False
-        Me.DataGridViewTextBoxColumn1.FillWeight = 50
-        Me.ColCOM.FillWeight = 25
-        Me.ColCOM.HeaderText = "COM"
-        Me.DataGridViewTextBoxColumn2.FillWeight = 25
-        '
-        'MainSplitContainerVertical: view buttons above, grid and log below
-        '
-        Me.MainSplitContainerVertical.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MainSplitContainerVertical.Name = "MainSplitContainerVertical"
-        Me.MainSplitContainerVertical.Orientation = System.Windows.Forms.Orientation.Horizontal
-        Me.MainSplitContainerVertical.Panel1.Controls.Add(Me.GroupRightTop)
-        Me.MainSplitContainerVertical.Panel2.Controls.Add(Me.GroupRightBottom)
-        Me.MainSplitContainerVertical.Size = New System.Drawing.Size(836, 640)
-        Me.MainSplitContainerVertical.SplitterDistance = 120
-        Me.GroupRightTop.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GroupRightTop.Name = "GroupRightTop"
-        Me.GroupRightTop.Panel.Controls.AddRange(New System.Windows.Forms.Control() {Me.CheckButtonInstCurr, Me.CheckButtonRMSCurr, Me.CheckButtonGuadagnoCurr, Me.CheckButtonUserMemory, Me.CheckButtonParametri, Me.CheckButtonOffsetCurr, Me.CheckButtonStatoFusibili, Me.CheckButtonInfoScheda, Me.lblInputs, Me.lblValInputs})
-        Me.CheckButtonInstCurr.Location = New System.Drawing.Point(6, 6)
-        Me.CheckButtonInstCurr.Name = "CheckButtonInstCurr"
-        Me.CheckButtonInstCurr.Size = New System.Drawing.Size(100, 40)
-        Me.CheckButtonRMSCurr.Location = New System.Drawing.Point(109, 6)
-        Me.CheckButtonRMSCurr.Name = "CheckButtonRMSCurr"
-        Me.CheckButtonRMSCurr.Size = New System.Drawing.Size(100, 40)
-        Me.CheckButtonGuadagnoCurr.Location = New System.Drawing.Point(212, 6)
-        Me.CheckButtonGuadagnoCurr.Name = "CheckButtonGuadagnoCurr"
-        Me.CheckButtonGuadagnoCurr.Size = New System.Drawing.Size(100, 40)
-        Me.CheckButtonUserMemory.Location = New System.Drawing.Point(315, 6)
-        Me.CheckButtonUserMemory.Name = "CheckButtonUserMemory"
-        Me.CheckButtonUserMemory.Size = New System.Drawing.Size(100, 40)
-        Me.CheckButtonUserMemory.Text = "User Memory"
-        Me.CheckButtonParametri.Location = New System.Drawing.Point(418, 6)
-        Me.CheckButtonParametri.Name = "CheckButtonParametri"
-        Me.CheckButtonParametri.Size = New System.Drawing.Size(100, 40)
-        Me.CheckButtonOffsetCurr.Location = New System.Drawing.Point(521, 6)
-        Me.CheckButtonOffsetCurr.Name = "CheckButtonOffsetCurr"
-        Me.CheckButtonOffsetCurr.Size = New System.Drawing.Size(100, 40)
-        Me.CheckButtonStatoFusibili.Location = New System.Drawing.Point(624, 6)
-        Me.CheckButtonStatoFusibili.Name = "CheckButtonStatoFusibili"
-        Me.CheckButtonStatoFusibili.Size = New System.Drawing.Size(100, 40)
-        Me.CheckButtonInfoScheda.Location = New System.Drawing.Point(727, 6)
-        Me.CheckButtonInfoScheda.Name = "CheckButtonInfoScheda"
-        Me.CheckButtonInfoScheda.Size = New System.Drawing.Size(100, 40)
-        Me.CheckButtonInfoScheda.Text = "Info"
-        Me.CheckSet.CheckButtons.AddRange(New ComponentFactory.Krypton.Toolkit.KryptonCheckButton() {Me.CheckButtonInstCurr, Me.CheckButtonRMSCurr, Me.CheckButtonGuadagnoCurr, Me.CheckButtonUserMemory, Me.CheckButtonParametri, Me.CheckButtonOffsetCurr, Me.CheckButtonStatoFusibili, Me.CheckButtonInfoScheda})
-        Me.CheckSet.CheckedButton = Me.CheckButtonInstCurr
-        Me.lblInputs.Location = New System.Drawing.Point(6, 50)
-        Me.lblInputs.Name = "lblInputs"
-        Me.lblInputs.Size = New System.Drawing.Size(110, 20)
-        Me.lblInputs.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblValInputs.Font = New System.Drawing.Font("Courier New", 10.0!, System.Drawing.FontStyle.Bold)
-        Me.lblValInputs.Location = New System.Drawing.Point(118, 50)
-        Me.lblValInputs.Name = "lblValInputs"
-        Me.lblValInputs.Size = New System.Drawing.Size(700, 20)
-        Me.lblValInputs.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        '
-        'GroupRightBottom: the readings table, or the frame log with its save, clear and pause buttons
-        '
-        Me.GroupRightBottom.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup() {Me.buttonSpecUpDown, Me.buttonSpecLog, Me.buttonSpecTabella})
-        Me.GroupRightBottom.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GroupRightBottom.Name = "GroupRightBottom"
-        Me.GroupRightBottom.Panel.Controls.Add(Me.btnSave)
-        Me.GroupRightBottom.Panel.Controls.Add(Me.btnClear)
-        Me.GroupRightBottom.Panel.Controls.Add(Me.btnPause)
-        Me.GroupRightBottom.Panel.Controls.Add(Me.dgvSlave)
-        Me.GroupRightBottom.Panel.Controls.Add(Me.rtbLogSeriale)
-        Me.buttonSpecUpDown.Text = "^v"
-        Me.buttonSpecLog.Text = "Log"
-        Me.buttonSpecTabella.Text = "Tab"
-        Me.btnSave.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnSave.Location = New System.Drawing.Point(448, 4)
-        Me.btnSave.Name = "btnSave"
-        Me.btnSave.Size = New System.Drawing.Size(120, 32)
-        Me.btnSave.Visible = False
-        Me.btnClear.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnClear.Location = New System.Drawing.Point(572, 4)
-        Me.btnClear.Name = "btnClear"
-        Me.btnClear.Size = New System.Drawing.Size(120, 32)
-        Me.btnClear.Visible = False
-        Me.btnPause.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnPause.Location = New System.Drawing.Point(696, 4)
-        Me.btnPause.Name = "btnPause"
-        Me.btnPause.Size = New System.Drawing.Size(120, 32)
-        Me.btnPause.Values.Image = My.Resources.Pause
-        Me.btnPause.Visible = False
-        '
-        'dgvSlave: name, value, unit, info and the write button of column 4
-        '
-        Me.dgvSlave.AllowUserToAddRows = False
-        Me.dgvSlave.AllowUserToDeleteRows = False
-        Me.dgvSlave.AllowUserToResizeRows = False
-        Me.dgvSlave.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColAddr, Me.ColSimbolico, Me.ColTipo, Me.ColDimensione, Me.ColScriviValore})
-        Me.dgvSlave.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgvSlave.MultiSelect = False
-        Me.dgvSlave.Name = "dgvSlave"
-        Me.dgvSlave.ReadOnly = True
-        Me.dgvSlave.RowHeadersVisible = False
-        Me.dgvSlave.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
-        Me.ColAddr.Name = "ColAddr"
-        Me.ColAddr.Width = 250
-        Me.ColSimbolico.Name = "ColSimbolico"
-        Me.ColSimbolico.Width = 160
-        Me.ColTipo.Name = "ColTipo"
-        Me.ColTipo.Width = 110
-        Me.ColDimensione.Name = "ColDimensione"
-        Me.ColDimensione.Width = 200
-        Me.ColScriviValore.Name = "ColScriviValore"
-        Me.ColScriviValore.Width = 140
-        Me.rtbLogSeriale.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.rtbLogSeriale.Font = New System.Drawing.Font("Courier New", 9.0!)
-        Me.rtbLogSeriale.Name = "rtbLogSeriale"
-        Me.rtbLogSeriale.ReadOnly = True
-        '
-        'frmMain
-        '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1160, 740)
-        Me.Controls.Add(Me.PanelPrincipale)
-        Me.Controls.Add(Me.StatusStrip)
-        Me.Controls.Add(Me.MenuStripMain)
-        Me.KeyPreview = True
-        Me.MainMenuStrip = Me.MenuStripMain
-        Me.Name = "frmMain"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.MenuStripMain.ResumeLayout(False)
-        Me.MenuStripMain.PerformLayout()
-        Me.StatusStrip.ResumeLayout(False)
-        Me.StatusStrip.PerformLayout()
-        Me.PanelPrincipale.ResumeLayout(False)
-        Me.PanelPrincipale.PerformLayout()
-        Me.ResumeLayout(False)
-        Me.PerformLayout()
-
-    End Sub
-
-
-#End Region
-
-    ''' <summary>
-    ''' Both fields are 0 until something assigns them, so any code that restores a splitter
-    ''' size from them must handle 0.
-    ''' </summary>
-    Private _heightUpDown As Integer
-    Private _widthLeftRight As Integer
-
-#Region " Protected Overridable Sub Dispose(ByVal disposing As Boolean) "
-    ''' <summary>
-    ''' Rilascia le risorse utilizzate
-    ''' </summary>
-    <System.Diagnostics.DebuggerNonUserCode()>
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' The finalizer path passes disposing as False. Managed objects such as the designer's
-        ' components must only be released when Dispose was called explicitly, because during
-        ' finalization they may already be collected.
-        If disposing Then
-            ' components stays Nothing unless something assigns it. This check keeps Dispose
-            ' from throwing on a form that never created a container.
-            If Not (components Is Nothing) Then
-                components.Dispose()
-            End If
+        WorkDirectory = Application.StartupPath
+        If Not Directory.Exists(WorkDirectory) Then
+            ' End stops the whole process at once, before any settings are loaded.
+            MessageBox.Show("The Directory '" & WorkDirectory & "' doesn't exists!", "Directory Not Found!", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            End
         End If
-        ' The base call runs on both paths, after this form's own components, so KryptonForm
-        ' still releases its own resources even when disposing is False.
-        MyBase.Dispose(disposing)
+
+        ' While this flag is True, txtTemperature_TextChanged saves nothing, so values set during
+        ' load are not written back to the settings.
+        FlgOnLoad = True
+
+        ' carica la configurazione
+        My.Settings.Reload()
+
+        ' assegna l'icona del form 
+        Me.Icon = My.Resources.VelteRa
+
+        ' aggiorna lo stato degli oggetti menu' della lingua selezionata
+        ' in base alle impostazioni specificate
+        tsmItaliano.Checked = If(My.Settings.LinguaPC = 0, True, False)
+        tsmInglese.Checked = If(My.Settings.LinguaPC = 1, True, False)
+        tsmPolacco.Checked = If(My.Settings.LinguaPC = 2, True, False)
+        tsmTedesco.Checked = If(My.Settings.LinguaPC = 3, True, False)
+
+        ' se i temi sono stati abilitati nel file app.manifest
+        ' puo' essere invocata la seguente funzione per cambiare
+        ' il tema della grafica in modo da emulare il ribbon Office 2010 e altri
+        Select Case My.Settings.Tema
+            Case 0
+                VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Blue
+                UpdateCollapsedSizing(True, False, False, False, False, False, False, False, 0)
+            Case 2
+                VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Black
+                UpdateCollapsedSizing(False, False, True, False, False, False, False, False, 2)
+            Case 3
+                VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleOrange
+                UpdateCollapsedSizing(False, False, False, True, False, False, False, False, 3)
+            Case 4
+                VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparklePurple
+                UpdateCollapsedSizing(False, False, False, False, True, False, False, False, 4)
+            Case 5
+                VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleBlue
+                UpdateCollapsedSizing(False, False, False, False, False, True, False, False, 5)
+            Case 6
+                VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
+                UpdateCollapsedSizing(False, False, False, False, False, False, True, False, 6)
+            Case 7
+                VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
+                UpdateCollapsedSizing(False, False, False, False, False, False, False, True, 7)
+            ' Tema 1 and any unknown value both land here. UpdateCollapsedSizing then saves 1, so
+            ' an out-of-range setting is rewritten as Silver.
+            Case Else
+                VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Silver
+                UpdateCollapsedSizing(False, True, False, False, False, False, False, False, 1)
+        End Select
+
+        ' aggiorna la lingua dell'interfaccia in base alla preferenza utente
+        AggiornaLingua(True)
+        ' carica la configurazione
+        My.Settings.Reload()
+
+        ' imposta la selezione della icona del menu' in base alla preferenza utente
+        tscIcone.SelectedIndex = My.Settings.Icone
+
+        ' nasconde il form splash 
+        frmSplashScreen.Close()
+
+        ' aggiorna lo stato della status strip
+        AggiornaStatusStripMain()
+
+        ' imposta il titolo del form main per visualizzare la versione
+        Me.Text = String.Format(ResourcesLang(23) & " - Vers. {0}", My.Application.Info.Version.ToString())
+
+        ' pulisce le variabili di input/output per le caselle di input numerico
+        Messaggio = String.Empty
+        ' Titolo and Messaggio carry the title and prompt text into the input dialog.
+        Titolo = String.Empty
+
+        ' pulisce il log
+        PulisciLog()
+
+        ' aggiorna form
+        Me.Refresh()
+
+        ' imposta i gestori degli eventi
+        SetupEventHandlers()
+
+        ' avvia il polling
+        FlgAvvioPolling = True
+
+        ' This dialog is modal, so Load waits here. FlgAvvioPolling stays True through it and
+        ' through the tree rebuild, so the first AfterSelect does not fill the grid with the
+        ' placeholder text.
+        frmOffline.ShowDialog()
+
+        ' abilita o disattiva il pulsante per il controllo degli stati hw della slave
+        CheckButtonStatoFusibili.Enabled = If(My.Settings.Type_Slave = 2, False, True)
+
+
+        ' Building the tree selects the first slave node, which raises AfterSelect and sets
+        ' NumSlaveSel and RealNumChans.
+        AggiornaAlberoSelezione()
+
+        FlgAvvioPolling = False
+        FlgOnLoad = False
+
     End Sub
-#End Region
+
+    Private Sub frmMain_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+
+        ' Shortcuts with Alt or Shift are ignored entirely.
+        If e.Alt OrElse e.Shift Then Exit Sub
+
+        If e.Control Then
+            ' combinazioni di tasti con il tasto CTRL
+            Select Case e.KeyCode
+
+                Case Keys.F2
+                    CheckButtonInstCurr.Checked = True
+
+                Case Keys.F3
+                    CheckButtonRMSCurr.Checked = True
+
+                Case Keys.F4
+                    CheckButtonGuadagnoCurr.Checked = True
+
+                Case Keys.F5
+                    CheckButtonUserMemory.Checked = True
+
+                Case Keys.F6
+                    CheckButtonParametri.Checked = True
+
+                Case Keys.F7
+                    CheckButtonOffsetCurr.Checked = True
+
+                Case Keys.F8
+                    ' The button is disabled for Type_Slave 2, so Ctrl+F8 does nothing then.
+                    If CheckButtonStatoFusibili.Enabled Then CheckButtonStatoFusibili.Checked = True
+
+                Case Keys.F9
+                    CheckButtonInfoScheda.Checked = True
+
+            End Select
+        Else
+            ' combinazioni di tasti funzione
+            Select Case e.KeyCode
+
+                ' These keys call the click handlers directly, so they act whether or not the
+                ' button is shown or enabled at that moment.
+                Case Keys.F2
+                    btnResetCOM_Click(sender, e)
+
+                Case Keys.F3
+                    btnStampa_Click(sender, e)
+
+                Case Keys.F4
+                    btnAnnulla_Click(sender, e)
+
+                Case Keys.F5
+                    btnSave_Click(sender, e)
+
+                Case Keys.F6
+                    btnClear_Click(sender, e)
+
+                Case Keys.F7
+                    btnPause_Click(sender, e)
+
+            End Select
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Abort raises ThreadAbortException inside the polling thread. It is only called if the thread
+    ''' was ever created.
+    ''' </summary>
+    Private Sub frmMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+
+        ' qui possiamo controllare il thread di polling e forzare
+        ' la sua terminazione
+
+        If Not (ThreadTx Is Nothing) Then ThreadTx.Abort()
+
+    End Sub
+
+    ''' <summary>
+    ''' Exactly one flag should be True. IdTema must match the numbers in the Select in Load (0 to
+    ''' 7, with 1 for Silver), because it is saved right away and read back there on the next start.
+    ''' </summary>
+    Private Sub UpdateCollapsedSizing(ByVal FlgOffice2010Blue As Boolean, ByVal FlgOffice2010Silver As Boolean, _
+                                      ByVal FlgOffice2010Black As Boolean, ByVal FlgpSarkleOrange As Boolean, _
+                                      ByVal FlgpSarklePurple As Boolean, ByVal FlgpSarkleBlue As Boolean, _
+                                      ByVal FlgProfessionalSystem As Boolean, ByVal FlgCustom As Boolean, _
+                                      ByVal IdTema As Integer)
+
+        tsmTemaOffice2010Blue.Checked = FlgOffice2010Blue
+        tsmTemaOffice2010Silver.Checked = FlgOffice2010Silver
+        tsmTemaOffice2010Black.Checked = FlgOffice2010Black
+        tsmTemaSparkleOrange.Checked = FlgpSarkleOrange
+        tsmTemaSparklePurple.Checked = FlgpSarklePurple
+        tsmTemaSparkleBlue.Checked = FlgpSarkleBlue
+        tsmTemaProfessionalSystem.Checked = FlgProfessionalSystem
+        tsmTemaProfessionalOffice2003.Checked = FlgCustom
+
+        ' salva la preferenza
+        My.Settings.Tema = IdTema
+        My.Settings.Save()
+
+    End Sub
+
+    Private Sub tsmTemaOffice2010Blue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaOffice2010Blue.Click
+        ' A click on the theme that is already checked does nothing, so the palette is not
+        ' reapplied and the setting is not saved again.
+        If Not tsmTemaOffice2010Blue.Checked Then
+            VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Blue
+            UpdateCollapsedSizing(True, False, False, False, False, False, False, False, 0)
+            AggiornaStatusStripMain()
+        End If
+    End Sub
+
+    Private Sub tsmTemaOffice2010Silver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaOffice2010Silver.Click
+        If Not tsmTemaOffice2010Silver.Checked Then
+            VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Silver
+            UpdateCollapsedSizing(False, True, False, False, False, False, False, False, 1)
+            AggiornaStatusStripMain()
+        End If
+    End Sub
+
+    Private Sub tsmTemaOffice2010Black_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaOffice2010Black.Click
+        If Not tsmTemaOffice2010Black.Checked Then
+            VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Black
+            UpdateCollapsedSizing(False, False, True, False, False, False, False, False, 2)
+            AggiornaStatusStripMain()
+        End If
+    End Sub
+
+    Private Sub tsmTemaSparkleOrange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaSparkleOrange.Click
+        If Not tsmTemaSparkleOrange.Checked Then
+            VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleOrange
+            UpdateCollapsedSizing(False, False, False, True, False, False, False, False, 3)
+            AggiornaStatusStripMain()
+        End If
+    End Sub
+
+    Private Sub tsmTemaSparklePurple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaSparklePurple.Click
+        If Not tsmTemaSparklePurple.Checked Then
+            VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparklePurple
+            UpdateCollapsedSizing(False, False, False, False, True, False, False, False, 4)
+            AggiornaStatusStripMain()
+        End If
+    End Sub
+
+    Private Sub tsmTemaSparkleBlue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaSparkleBlue.Click
+        If Not tsmTemaSparkleBlue.Checked Then
+            VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleBlue
+            UpdateCollapsedSizing(False, False, False, False, False, True, False, False, 5)
+            AggiornaStatusStripMain()
+        End If
+    End Sub
+
+    Private Sub tsmTemaProfessionalSystem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaProfessionalSystem.Click
+        If Not tsmTemaProfessionalSystem.Checked Then
+            VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
+            UpdateCollapsedSizing(False, False, False, False, False, False, True, False, 6)
+            AggiornaStatusStripMain()
+        End If
+    End Sub
+
+    Private Sub tsmTemaProfessionalOffice2003_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaProfessionalOffice2003.Click
+        If Not tsmTemaProfessionalOffice2003.Checked Then
+            VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
+            UpdateCollapsedSizing(False, False, False, False, False, False, False, True, 7)
+            AggiornaStatusStripMain()
+        End If
+    End Sub
+
+    '' gestisce il pulsante per 'pin' o 'unpin' della barra inferiore
+    '' per fare ciò' manipola lo splitter contenitore tra le
+    '' parti superiore e inferiore
+    Private Sub buttonSpecUpDown_Click(sender As Object, e As EventArgs) Handles buttonSpecUpDown.Click
+        ' sospende temporaneamente il layout
+        MainSplitContainerVertical.SuspendLayout()
+        ' FixedPanel.None marks the expanded state. Each branch switches the state, so the next
+        ' click undoes it.
+        If MainSplitContainerVertical.FixedPanel = FixedPanel.None Then
+            ' vuole spostare il gruppo verso il basso
+            MainSplitContainerVertical.FixedPanel = FixedPanel.Panel2
+            MainSplitContainerVertical.IsSplitterFixed = True
+
+            ' recupera l'ultima altezza memorizzata
+            _heightUpDown = MainSplitContainerVertical.Panel2.Height
+
+            ' calcola le dimensioni che sono richieste
+            Dim needHeight As Integer = GroupRightBottom.PreferredSize.Height
+
+            ' imposta il pannello inferiore in modo che non possa
+            ' essere ridotto ad una dimensione troppo piccola
+            MainSplitContainerVertical.Panel2MinSize = needHeight
+
+            ' richiede le dimensioni per splitter
+            MainSplitContainerVertical.SplitterDistance = MainSplitContainerVertical.Height
+            ' The menu check mirrors whether the lower panel is expanded.
+            tsmParametri.Checked = False
+
+        Else
+            ' vuole ridurre il gruppo dalla posizione inferiore
+            MainSplitContainerVertical.FixedPanel = FixedPanel.None
+            MainSplitContainerVertical.IsSplitterFixed = False
+
+            ' imposta il pannello inferiore in modo che non possa
+            ' essere ridotto ad una dimensione troppo piccola
+            MainSplitContainerVertical.Panel2MinSize = 30
+
+            ' imposta l'altezza ripristinando l'altezza salvata recentemente
+            MainSplitContainerVertical.SplitterDistance = MainSplitContainerVertical.Height - _heightUpDown - MainSplitContainerVertical.SplitterWidth - 50
+            tsmParametri.Checked = True
+        End If
+
+        ' riprende il layout temporaneamente sospeso
+        MainSplitContainerVertical.ResumeLayout()
+
+    End Sub
+
+    '' gestisce il pulsante di 'pin' o 'unpin' della barra laterale sinistra
+    '' per fare ciò' manipola lo splitter contenitore tra la parte superiore e quella inferiore
+    Private Sub buttonSpecLeftRight_Click(sender As Object, e As EventArgs) Handles buttonSpecLeftRight.Click
+        ' sospende temporaneamente il layout
+        MainSplitContainerHorizontal.SuspendLayout()
+        If MainSplitContainerHorizontal.FixedPanel = FixedPanel.None Then
+            ' vuole spostare il pannello verso sinistra
+            MainSplitContainerHorizontal.FixedPanel = FixedPanel.Panel1
+
+            MainSplitContainerHorizontal.IsSplitterFixed = True
+
+            ' salva la larghezza
+            _widthLeftRight = GroupLeft.Width
+
+            ' imposta il pannello destro in modo che non possa
+            ' essere ridotto troppo
+            Dim widthCaption As Integer = 31
+            ' 31 pixels leaves room for the header once it is turned to the right side.
+            MainSplitContainerHorizontal.Panel1MinSize = widthCaption
+
+            ' calcola le dimensioni richieste per splitter
+            MainSplitContainerHorizontal.SplitterDistance = widthCaption
+
+
+            ' aggiorna lo stato dei pulsanti
+            GroupLeft.HeaderPositionPrimary = VisualOrientation.Right
+            ' The pin button moves with the rotated header; it goes back to Far when the panel is
+            ' restored.
+            GroupLeft.ButtonSpecs(0).Edge = PaletteRelativeEdgeAlign.Near
+            tsmStruttura.Checked = False
+        Else
+
+            ' vuole ripristinare il pannello sinistro nell'aspetto normale
+            MainSplitContainerHorizontal.FixedPanel = FixedPanel.None
+            MainSplitContainerHorizontal.IsSplitterFixed = False
+
+            ' imposta il panel destro in modo che non possa
+            ' essere ridotto troppo
+            MainSplitContainerHorizontal.Panel1MinSize = 100
+
+            ' recupera la larghezza salvata
+            MainSplitContainerHorizontal.SplitterDistance = _widthLeftRight
+
+            ' aggiorna lo stato dei pulsanti
+            GroupLeft.HeaderPositionPrimary = VisualOrientation.Top
+            GroupLeft.ButtonSpecs(0).Edge = PaletteRelativeEdgeAlign.Far
+            tsmStruttura.Checked = True
+        End If
+
+        ' riprende il layout temporaneamente sospeso
+        MainSplitContainerHorizontal.ResumeLayout()
+    End Sub
+
+    Public Sub AggiornaAlberoSelezione()
+
+        Try
+
+            ' è reinizializzata la struttura Master
+            TreeViewStruttura.Nodes.Clear()
+            TreeViewStruttura.Nodes.Add(ResourcesLang(73))
+            TreeViewStruttura.Nodes(0).ImageIndex = 0
+
+            ' impostazione del controllo tree per la gestione del master
+            Dim nodoMaster As System.Windows.Forms.TreeNode
+            nodoMaster = TreeViewStruttura.Nodes(0)
+
+            ' idx is never used.
+            Dim idx As Integer = 0
+            ' ricerca degli apparati
+            For slave As Integer = 0 To My.Settings.Num_Slave
+
+                ' With 16 or more slaves, every node shows the channel count of slave 0.
+                ' AfterSelect uses the same rule at the RealNumChans step, so both places must
+                ' change together.
+                If My.Settings.Num_Slave >= 16 Then
+                    ' configurazione generica
+                    nodoMaster.Nodes.Add(ResourcesLang(54) & " [" & ArrayNumChans(Num_Canali(0)).ToString.PadLeft(2, "0"c) & " CH] " & "Addr." & (slave + 0 + My.Settings.Addr_Slave).ToString())
+                Else
+                    ' variabile
+                    nodoMaster.Nodes.Add(ResourcesLang(54) & " [" & ArrayNumChans(Num_Canali(slave)).ToString.PadLeft(2, "0"c) & " CH] " & "Addr." & (slave + 0 + My.Settings.Addr_Slave).ToString())
+                End If
+
+                ' The last node added is always the one for the current slave.
+                nodoMaster.Nodes(nodoMaster.Nodes.Count - 1).ImageIndex = 1
+                nodoMaster.Nodes(nodoMaster.Nodes.Count - 1).BackColor = TreeViewStruttura.BackColor
+
+                ' imposta il primo nodo 
+                If slave = 0 Then
+                    ' Selecting the first slave raises AfterSelect while the tree is still being
+                    ' filled.
+                    TreeViewStruttura.SelectedNode = nodoMaster.Nodes(0)
+                End If
+
+            Next
+
+            ' espande la lista
+            TreeViewStruttura.ExpandAll()
+
+            ' forza update dell'albero
+            TreeViewStruttura.Update()
+
+        Catch ex As Exception
+            ' On an error the tree may be left partly built.
+            MessageBox.Show(ex.Message, ResourcesLang(22), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    ' evento generato alla selezione di un nodo dell'albero 
+    ' che rappresenta la struttura gerarchica
+    Private Sub TreeViewStruttura_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TreeViewStruttura.AfterSelect
+
+        ' Setting SelectedNode here raises AfterSelect again for the first slave before this call
+        ' goes on with that same node.
+        If TreeViewStruttura.SelectedNode.Text.StartsWith(ResourcesLang(73)) Then
+            ' non può essere selezionato il nodo che contiene la stringa della versione
+            '(è visualizzato perche' manca un titolo nel DialogText)
+            TreeViewStruttura.SelectedNode = TreeViewStruttura.SelectedNode.Nodes(0)
+        End If
+        ' The previous slave is kept to tell whether the selection really changed.
+        Dim precNumSlaveSel As Integer = NumSlaveSel
+
+
+        ' ricava il numero della slave selezionata dal percorso del nodo
+        With TreeViewStruttura.SelectedNode
+
+            Dim Idx As Integer = 0
+            ' FullPath joins node texts with the TreeView path separator, "\" by default, so a
+            ' slave node reads as root text, "\", then its own text; the root alone has no
+            ' separator and maps to slave 0.
+            Dim idxSpazio As Integer = .FullPath.IndexOf("\")
+            If idxSpazio < 0 Then NumSlaveSel = 0 : GoTo ExitProcSel
+            With .FullPath.Substring(idxSpazio + 1)
+                ' The first "." after the separator must be the one in "Addr.", so the slave label
+                ' from ResourcesLang(54) must not contain a dot.
+                Idx = .IndexOf(".")
+                If Idx < 0 Then NumSlaveSel = 0 : GoTo ExitProcSel
+                Dim Idx2 = .IndexOf(" ", Idx + 2)
+                If Idx2 < 0 Then
+                    ' With no space after the dot, everything after it is the address. For
+                    ' example, "... [08 CH] Addr.7" with Addr_Slave 5 gives NumSlaveSel 2.
+                    NumSlaveSel = CInt(.Substring(Idx + 1)) - My.Settings.Addr_Slave
+                Else
+                    ' When a space follows, the digits are read from two characters after the dot
+                    ' up to that space, so this form expects exactly one character between the dot
+                    ' and the number.
+                    NumSlaveSel = (If(Idx2 < 0, 0, CInt(.Substring(Idx + 2, Idx2 - Idx - 2))) - My.Settings.Addr_Slave)
+                End If
+            End With
+
+ExitProcSel:
+        End With
+
+        ' imposta il numero di canali
+        If My.Settings.Num_Slave >= 16 Then
+            ' This is the same rule used when the tree is built.
+            RealNumChans = Num_Canali(0)
+        Else
+            RealNumChans = Num_Canali(NumSlaveSel)
+        End If
+
+        ' Aggiorna la struttura gerarchica di destra
+        GroupRightTop.ValuesPrimary.Heading = ArrayTypeSlave(My.Settings.Type_Slave) & " - " & ResourcesLang(75)
+        ' The heading shows a 1-based slave number next to its bus address.
+        GroupRightBottom.ValuesPrimary.Heading = ResourcesLang(57) & " n^ " & (NumSlaveSel + 1) & _
+                                                  " - Addr. " & (My.Settings.Addr_Slave + NumSlaveSel).ToString()
+
+        ' aggiorna lista debug se e' visibile la lista dei dati 
+        AggiornaElencoDebug()
+
+        ' se non era in polling e il nodo selezionato e' differente dal 
+        ' precedente azzera l'ultima lettura dei dati per mostrare la stringa 
+        ' WAIT REFRESH
+        ' non azzera nel caso stiamo avviando il polling
+        If FlgAvvioPolling = False _
+           AndAlso NumSlaveSel <> precNumSlaveSel Then
+            ' Example: if ArrayNumChans(RealNumChans) is 8, the array gets 18 entries, all showing
+            ' the placeholder until the next reading. This is skipped during startup and when the
+            ' same slave is picked again.
+            Array.Resize(ValueDATA_IEC, 10 + ArrayNumChans(RealNumChans))
+            For cont As Integer = 0 To ValueDATA_IEC.Count - 1
+                ValueDATA_IEC(cont) = "Wait Refresh..."
+            Next
+        End If
+
+        'flag che forza il ridisegno della griglia;
+        FlgRestartCont = True
+
+    End Sub
+
+    Private Sub TreeViewStruttura_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeViewStruttura.NodeMouseClick
+        ' A right click also selects the node, which raises AfterSelect for it.
+        If e.Button = System.Windows.Forms.MouseButtons.Right Then
+            TreeViewStruttura.SelectedNode = e.Node
+        End If
+    End Sub
+
+    Private Sub buttonSpecLog_Click(sender As Object, e As EventArgs) Handles buttonSpecLog.Click
+
+        ' portiamo in primo piano la rich text box (log)
+        Me.rtbLogSeriale.BringToFront()
+
+        ' The save, clear and pause buttons belong to the log view only; the table view hides them
+        ' again.
+        btnSave.Visible = True
+        btnSave.BringToFront()
+
+        btnClear.Visible = True
+        btnClear.BringToFront()
+
+        btnPause.Visible = True
+        btnPause.BringToFront()
+
+        buttonSpecLog.Checked = ButtonCheckState.Checked
+        buttonSpecTabella.Checked = ButtonCheckState.Unchecked
+
+    End Sub
+
+    Private Sub buttonSpecTabella_Click(sender As Object, e As EventArgs) Handles buttonSpecTabella.Click
+
+        ' portiamo in primo piano la data grid view (tabella)
+        Me.dgvSlave.BringToFront()
+        btnSave.Visible = False
+        btnClear.Visible = False
+        btnPause.Visible = False
+
+        buttonSpecLog.Checked = ButtonCheckState.Unchecked
+        buttonSpecTabella.Checked = ButtonCheckState.Checked
+
+    End Sub
+
+    ''' <summary>
+    ''' The log pointer, the line counter, the buffer and the text box are cleared together so they
+    ''' stay in step.
+    ''' </summary>
+    Public Sub PulisciLog()
+        LastPtLog = 0
+        IdLineLog = 0
+        Array.Resize(LogSeriale, 0)
+        rtbLogSeriale.Clear()
+    End Sub
+
+    ' cliccking in cells - start edit mode
+    Private Sub dgvSlave_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSlave.CellClick
+
+        Dim dgv As DataGridView = DirectCast(sender, DataGridView)
+
+        ' Check if the device header were clicked for modification
+        If e.RowIndex < 0 Then Exit Sub
+        ' With Protocollo 2 no cell is editable, and the selection is not moved to column 1.
+        If My.Settings.Protocollo = 2 Then Exit Sub
+
+        ' Column 4 is the only editable column, and a write is accepted only while FlgStartDebug
+        ' is set.
+        If e.ColumnIndex = 4 Then
+            If Not FlgStartDebug Then
+                MessageBox.Show(ResourcesLang(47), ResourcesLang(85), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+
+            ' colonna di input 
+            ' imposta le variabili locali che controllano il form richiesta
+            IdWrite = e.RowIndex
+            ' 65535 is the largest unsigned 16-bit value; the five-character limit on the answer
+            ' box matches its five digits.
+            MaxValInput = 65535
+
+            Titolo = ResourcesLang(85)
+            Messaggio = dgvSlave.Item(0, e.RowIndex).Value.ToString() & vbCrLf & ResourcesLang(85) & " : "
+
+            ' controllare il valore della colonna display 
+            ' il valore dovrebbe essere un numero a virgola mobile
+            If dgvSlave.Item(1, e.RowIndex).Value.ToString() = String.Empty OrElse _
+               dgvSlave.Item(1, e.RowIndex).Value.ToString().ToUpper().Contains("ERROR") Then
+                ' valore di input non valido
+                NewVal = 0
+            Else
+                ' Get the value and show it 
+                NewVal = dgvSlave.Item(1, e.RowIndex).Value.ToString()
+            End If
+
+            frmRichiesta.txtRisposta.MaxLength = 5
+
+            ' mostra la form 
+            frmRichiesta.ShowDialog()
+
+            ' aggiorna il valore 
+            If NewVal <> String.Empty Then
+
+                ' il dato sarà scritto o subito o alla prossima iterazione di polling
+                WriteVal = NewVal
+                ' FlgWrite is set last, after IdWrite and WriteVal hold the row and value to
+                ' write. An empty NewVal after the dialog leaves no write pending.
+                FlgWrite = 1
+            End If
+
+        End If
+
+        ' This runs for a click in any column, not only the input column.
+        dgvSlave.Item(1, e.RowIndex).Selected = True
+
+
+    End Sub
+
+    Private Sub txtTemperature_TextChanged(sender As Object, e As EventArgs) Handles txtTemperature.TextChanged
+
+        If FlgOnLoad Then Exit Sub
+        ' Non-numeric text is ignored, so the last valid value stays saved. CInt rounds decimals
+        ' (for example "21.6" becomes 22) and throws on numbers outside the Integer range.
+        If Not IsNumeric(txtTemperature.Text) Then Exit Sub
+        ' salva la configurazione
+        My.Settings.Temperature = CInt(txtTemperature.Text)
+        My.Settings.Save()
+
+    End Sub
+
+    Private Sub btnResetCOM_Click(sender As Object, e As EventArgs) Handles btnResetCOM.Click
+        ' This only raises the flag; nothing here touches the port.
+        FlgResetCOM = True
+    End Sub
+
+    Private Sub btnStampa_Click(sender As Object, e As EventArgs) Handles btnStampa.Click
+
+        Dim SaveFileDialog1 As New SaveFileDialog()
+        Dim myStream As Stream = Nothing
+        Dim result As Integer
+
+        Try
+
+            ' imposta Nothing al file writer globale
+            FileWriter = Nothing
+
+            SaveFileDialog1.Title = ResourcesLang(95)
+            SaveFileDialog1.InitialDirectory = My.Settings.DirSalva
+            SaveFileDialog1.Filter = ResourcesLang(58) & " (*.txt)|*.txt|" & ResourcesLang(67) & " (*.*)|*.*"
+            SaveFileDialog1.FilterIndex = 1
+            SaveFileDialog1.RestoreDirectory = False
+            SaveFileDialog1.OverwritePrompt = True
+
+            result = SaveFileDialog1.ShowDialog()
+
+            ' Exit Sub still runs the Finally block.
+            If result <> DialogResult.OK Then Exit Sub
+
+            myStream = SaveFileDialog1.OpenFile()
+
+            If (myStream Is Nothing) Then Exit Sub
+
+            ' apre il file writer
+            FileWriter = New StreamWriter(myStream)
+
+            ' salva il path sorgente scelto su file di settings
+            My.Settings.DirSalva = Path.GetDirectoryName(SaveFileDialog1.FileName)
+            My.Settings.Save()
+
+            ' scrive informazioni preliminari 
+            FileWriter.WriteLine(ResourcesLang(62) & " : " & Date.Now())
+            FileWriter.WriteLine(String.Empty)
+
+            ' scrive i dati di intestazione richiesti
+            For cont As Integer = 0 To NumData - 1
+                ' Names are padded to 30 characters, so the colons line up. For example, a
+                ' 12-character name gets 18 spaces. A name longer than 30 gives StrDup a negative
+                ' count, which throws.
+                FileWriter.WriteLine(dgvSlave.Item(0, cont).Value.ToString() & _
+                                     StrDup(30 - dgvSlave.Item(0, cont).Value.ToString().Length, " "c) & ": " & _
+                                     dgvSlave.Item(1, cont).Value.ToString() & " " & _
+                                     dgvSlave.Item(2, cont).Value.ToString() _
+                                     )
+            Next
+
+            ' chiude il file writer
+            FileWriter.Close()
+
+            ' segnala completamento operazione
+            MessageBox.Show(ResourcesLang(48), ResourcesLang(95), MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Catch Ex As Exception
+            MessageBox.Show(Ex.Message, ResourcesLang(22), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            ' Check this again, since we need to make sure we didn't throw an exception on open.
+            ' chiude il file writer se ancora 'aperto' 
+            If (Not (FileWriter Is Nothing)) Then
+                ' Finally also runs after a cancel or an error. The global writer is closed and
+                ' cleared here so no later code writes to a closed file.
+                FileWriter.Close()
+            End If
+            FileWriter = Nothing
+            If (Not (myStream Is Nothing)) Then myStream.Close()
+        End Try
+    End Sub
+
+    ' imposta la variabile di controllo per interruzione sequenza
+    ' di send messages
+    Private Sub btnAnnulla_Click(sender As Object, e As EventArgs) Handles btnAnnulla.Click
+        FlgAnnulla = True
+        ' The button stays disabled until other code enables it again, so repeated clicks have no
+        ' effect.
+        btnAnnulla.Enabled = False
+    End Sub
 
 End Class
