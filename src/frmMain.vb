@@ -40,30 +40,30 @@ Partial Public Class frmMain
         Select Case My.Settings.Tema
             Case 0
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Blue
-                UpdateCollapsedSizing(True, False, False, False, False, False, False, False, 0)
+                AggiornaSelezioneTema(True, False, False, False, False, False, False, False, 0)
             Case 2
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Black
-                UpdateCollapsedSizing(False, False, True, False, False, False, False, False, 2)
+                AggiornaSelezioneTema(False, False, True, False, False, False, False, False, 2)
             Case 3
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleOrange
-                UpdateCollapsedSizing(False, False, False, True, False, False, False, False, 3)
+                AggiornaSelezioneTema(False, False, False, True, False, False, False, False, 3)
             Case 4
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparklePurple
-                UpdateCollapsedSizing(False, False, False, False, True, False, False, False, 4)
+                AggiornaSelezioneTema(False, False, False, False, True, False, False, False, 4)
             Case 5
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleBlue
-                UpdateCollapsedSizing(False, False, False, False, False, True, False, False, 5)
+                AggiornaSelezioneTema(False, False, False, False, False, True, False, False, 5)
             Case 6
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
-                UpdateCollapsedSizing(False, False, False, False, False, False, True, False, 6)
+                AggiornaSelezioneTema(False, False, False, False, False, False, True, False, 6)
             Case 7
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
-                UpdateCollapsedSizing(False, False, False, False, False, False, False, True, 7)
-            ' Tema 1 and any unknown value both land here. UpdateCollapsedSizing then saves 1, so
+                AggiornaSelezioneTema(False, False, False, False, False, False, False, True, 7)
+            ' Tema 1 and any unknown value both land here. AggiornaSelezioneTema then saves 1, so
             ' an out-of-range setting is rewritten as Silver.
             Case Else
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Silver
-                UpdateCollapsedSizing(False, True, False, False, False, False, False, False, 1)
+                AggiornaSelezioneTema(False, True, False, False, False, False, False, False, 1)
         End Select
 
         ' aggiorna la lingua dell'interfaccia in base alla preferenza utente
@@ -199,20 +199,20 @@ Partial Public Class frmMain
     ''' Exactly one flag should be True. IdTema must match the numbers in the Select in Load (0 to
     ''' 7, with 1 for Silver), because it is saved right away and read back there on the next start.
     ''' </summary>
-    Private Sub UpdateCollapsedSizing(ByVal FlgOffice2010Blue As Boolean, ByVal FlgOffice2010Silver As Boolean, _
-                                      ByVal FlgOffice2010Black As Boolean, ByVal FlgpSarkleOrange As Boolean, _
-                                      ByVal FlgpSarklePurple As Boolean, ByVal FlgpSarkleBlue As Boolean, _
-                                      ByVal FlgProfessionalSystem As Boolean, ByVal FlgCustom As Boolean, _
+    Private Sub AggiornaSelezioneTema(ByVal FlgOffice2010Blue As Boolean, ByVal FlgOffice2010Silver As Boolean, _
+                                      ByVal FlgOffice2010Black As Boolean, ByVal FlgSparkleOrange As Boolean, _
+                                      ByVal FlgSparklePurple As Boolean, ByVal FlgSparkleBlue As Boolean, _
+                                      ByVal FlgProfessionalSystem As Boolean, ByVal FlgProfessionalOffice2003 As Boolean, _
                                       ByVal IdTema As Integer)
 
         tsmTemaOffice2010Blue.Checked = FlgOffice2010Blue
         tsmTemaOffice2010Silver.Checked = FlgOffice2010Silver
         tsmTemaOffice2010Black.Checked = FlgOffice2010Black
-        tsmTemaSparkleOrange.Checked = FlgpSarkleOrange
-        tsmTemaSparklePurple.Checked = FlgpSarklePurple
-        tsmTemaSparkleBlue.Checked = FlgpSarkleBlue
+        tsmTemaSparkleOrange.Checked = FlgSparkleOrange
+        tsmTemaSparklePurple.Checked = FlgSparklePurple
+        tsmTemaSparkleBlue.Checked = FlgSparkleBlue
         tsmTemaProfessionalSystem.Checked = FlgProfessionalSystem
-        tsmTemaProfessionalOffice2003.Checked = FlgCustom
+        tsmTemaProfessionalOffice2003.Checked = FlgProfessionalOffice2003
 
         ' salva la preferenza
         My.Settings.Tema = IdTema
@@ -225,7 +225,7 @@ Partial Public Class frmMain
         ' reapplied and the setting is not saved again.
         If Not tsmTemaOffice2010Blue.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Blue
-            UpdateCollapsedSizing(True, False, False, False, False, False, False, False, 0)
+            AggiornaSelezioneTema(True, False, False, False, False, False, False, False, 0)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -233,7 +233,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaOffice2010Silver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaOffice2010Silver.Click
         If Not tsmTemaOffice2010Silver.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Silver
-            UpdateCollapsedSizing(False, True, False, False, False, False, False, False, 1)
+            AggiornaSelezioneTema(False, True, False, False, False, False, False, False, 1)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -241,7 +241,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaOffice2010Black_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaOffice2010Black.Click
         If Not tsmTemaOffice2010Black.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Black
-            UpdateCollapsedSizing(False, False, True, False, False, False, False, False, 2)
+            AggiornaSelezioneTema(False, False, True, False, False, False, False, False, 2)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -249,7 +249,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaSparkleOrange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaSparkleOrange.Click
         If Not tsmTemaSparkleOrange.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleOrange
-            UpdateCollapsedSizing(False, False, False, True, False, False, False, False, 3)
+            AggiornaSelezioneTema(False, False, False, True, False, False, False, False, 3)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -257,7 +257,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaSparklePurple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaSparklePurple.Click
         If Not tsmTemaSparklePurple.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparklePurple
-            UpdateCollapsedSizing(False, False, False, False, True, False, False, False, 4)
+            AggiornaSelezioneTema(False, False, False, False, True, False, False, False, 4)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -265,7 +265,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaSparkleBlue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaSparkleBlue.Click
         If Not tsmTemaSparkleBlue.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleBlue
-            UpdateCollapsedSizing(False, False, False, False, False, True, False, False, 5)
+            AggiornaSelezioneTema(False, False, False, False, False, True, False, False, 5)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -273,7 +273,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaProfessionalSystem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaProfessionalSystem.Click
         If Not tsmTemaProfessionalSystem.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
-            UpdateCollapsedSizing(False, False, False, False, False, False, True, False, 6)
+            AggiornaSelezioneTema(False, False, False, False, False, False, True, False, 6)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -281,7 +281,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaProfessionalOffice2003_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaProfessionalOffice2003.Click
         If Not tsmTemaProfessionalOffice2003.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
-            UpdateCollapsedSizing(False, False, False, False, False, False, False, True, 7)
+            AggiornaSelezioneTema(False, False, False, False, False, False, False, True, 7)
             AggiornaStatusStripMain()
         End If
     End Sub

@@ -20,11 +20,11 @@ Partial Class frmOffline
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmOffline))
-        Me.PanelDoppioClick = New ComponentFactory.Krypton.Toolkit.KryptonPanel()
+        Me.PanelOffline = New ComponentFactory.Krypton.Toolkit.KryptonPanel()
         Me.btnInfo = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.btnAvvio = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.lblTitolo = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
-        Me.MenuStripFileRecenti = New System.Windows.Forms.MenuStrip()
+        Me.MenuStripLingua = New System.Windows.Forms.MenuStrip()
         Me.SelectLanguageToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmItaliano = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmInglese = New System.Windows.Forms.ToolStripMenuItem()
@@ -32,25 +32,25 @@ Partial Class frmOffline
         Me.tsmTedesco = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnImpostazioni = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.btnEsci = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        CType(Me.PanelDoppioClick, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.PanelDoppioClick.SuspendLayout()
-        Me.MenuStripFileRecenti.SuspendLayout()
+        CType(Me.PanelOffline, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelOffline.SuspendLayout()
+        Me.MenuStripLingua.SuspendLayout()
         Me.SuspendLayout()
         '
-        'PanelDoppioClick
+        'PanelOffline
         '
-        Me.PanelDoppioClick.Controls.Add(Me.btnInfo)
-        Me.PanelDoppioClick.Controls.Add(Me.btnAvvio)
-        Me.PanelDoppioClick.Controls.Add(Me.lblTitolo)
-        Me.PanelDoppioClick.Controls.Add(Me.MenuStripFileRecenti)
-        Me.PanelDoppioClick.Controls.Add(Me.btnImpostazioni)
-        Me.PanelDoppioClick.Controls.Add(Me.btnEsci)
-        Me.PanelDoppioClick.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PanelDoppioClick.Location = New System.Drawing.Point(0, 0)
-        Me.PanelDoppioClick.Name = "PanelDoppioClick"
-        Me.PanelDoppioClick.PanelBackStyle = CType(50, ComponentFactory.Krypton.Toolkit.PaletteBackStyle)
-        Me.PanelDoppioClick.Size = New System.Drawing.Size(549, 228)
-        Me.PanelDoppioClick.TabIndex = 0
+        Me.PanelOffline.Controls.Add(Me.btnInfo)
+        Me.PanelOffline.Controls.Add(Me.btnAvvio)
+        Me.PanelOffline.Controls.Add(Me.lblTitolo)
+        Me.PanelOffline.Controls.Add(Me.MenuStripLingua)
+        Me.PanelOffline.Controls.Add(Me.btnImpostazioni)
+        Me.PanelOffline.Controls.Add(Me.btnEsci)
+        Me.PanelOffline.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PanelOffline.Location = New System.Drawing.Point(0, 0)
+        Me.PanelOffline.Name = "PanelOffline"
+        Me.PanelOffline.PanelBackStyle = CType(50, ComponentFactory.Krypton.Toolkit.PaletteBackStyle)
+        Me.PanelOffline.Size = New System.Drawing.Size(549, 228)
+        Me.PanelOffline.TabIndex = 0
         '
         'btnInfo
         '
@@ -88,17 +88,17 @@ Partial Class frmOffline
         Me.lblTitolo.TabIndex = 179
         Me.lblTitolo.Values.Text = "Scegliere una delle seguenti opzioni :"
         '
-        'MenuStripFileRecenti
+        'MenuStripLingua
         '
-        Me.MenuStripFileRecenti.Dock = System.Windows.Forms.DockStyle.None
-        Me.MenuStripFileRecenti.Font = New System.Drawing.Font("Segoe UI", 9.0!)
-        Me.MenuStripFileRecenti.ImageScalingSize = New System.Drawing.Size(32, 32)
-        Me.MenuStripFileRecenti.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectLanguageToolStripMenuItem})
-        Me.MenuStripFileRecenti.Location = New System.Drawing.Point(0, 1)
-        Me.MenuStripFileRecenti.Name = "MenuStripFileRecenti"
-        Me.MenuStripFileRecenti.Size = New System.Drawing.Size(145, 40)
-        Me.MenuStripFileRecenti.TabIndex = 178
-        Me.MenuStripFileRecenti.Text = "MenuStrip1"
+        Me.MenuStripLingua.Dock = System.Windows.Forms.DockStyle.None
+        Me.MenuStripLingua.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.MenuStripLingua.ImageScalingSize = New System.Drawing.Size(32, 32)
+        Me.MenuStripLingua.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectLanguageToolStripMenuItem})
+        Me.MenuStripLingua.Location = New System.Drawing.Point(0, 1)
+        Me.MenuStripLingua.Name = "MenuStripLingua"
+        Me.MenuStripLingua.Size = New System.Drawing.Size(145, 40)
+        Me.MenuStripLingua.TabIndex = 178
+        Me.MenuStripLingua.Text = "MenuStrip1"
         '
         'SelectLanguageToolStripMenuItem
         '
@@ -186,7 +186,7 @@ Partial Class frmOffline
         Me.CancelButton = Me.btnEsci
         Me.ClientSize = New System.Drawing.Size(549, 228)
         Me.ControlBox = False
-        Me.Controls.Add(Me.PanelDoppioClick)
+        Me.Controls.Add(Me.PanelOffline)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
         Me.KeyPreview = True
         Me.MaximizeBox = False
@@ -195,20 +195,20 @@ Partial Class frmOffline
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "x"
-        CType(Me.PanelDoppioClick, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.PanelDoppioClick.ResumeLayout(False)
-        Me.PanelDoppioClick.PerformLayout()
-        Me.MenuStripFileRecenti.ResumeLayout(False)
-        Me.MenuStripFileRecenti.PerformLayout()
+        CType(Me.PanelOffline, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelOffline.ResumeLayout(False)
+        Me.PanelOffline.PerformLayout()
+        Me.MenuStripLingua.ResumeLayout(False)
+        Me.MenuStripLingua.PerformLayout()
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents PanelDoppioClick As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents PanelOffline As ComponentFactory.Krypton.Toolkit.KryptonPanel
     Friend WithEvents btnImpostazioni As ComponentFactory.Krypton.Toolkit.KryptonButton
     Friend WithEvents btnEsci As ComponentFactory.Krypton.Toolkit.KryptonButton
     Friend WithEvents lblTitolo As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Friend WithEvents btnAvvio As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Friend WithEvents MenuStripFileRecenti As System.Windows.Forms.MenuStrip
+    Friend WithEvents MenuStripLingua As System.Windows.Forms.MenuStrip
     Friend WithEvents SelectLanguageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmItaliano As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmInglese As System.Windows.Forms.ToolStripMenuItem

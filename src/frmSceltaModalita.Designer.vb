@@ -20,25 +20,25 @@ Partial Class frmSceltaModalita
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSceltaModalita))
-        Me.PanelDoppioClick = New ComponentFactory.Krypton.Toolkit.KryptonPanel()
+        Me.PanelSceltaModalita = New ComponentFactory.Krypton.Toolkit.KryptonPanel()
         Me.lblTitolo = New System.Windows.Forms.Label()
         Me.btnStandard = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.btnMultidrop = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        CType(Me.PanelDoppioClick, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.PanelDoppioClick.SuspendLayout()
+        CType(Me.PanelSceltaModalita, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelSceltaModalita.SuspendLayout()
         Me.SuspendLayout()
         '
-        'PanelDoppioClick
+        'PanelSceltaModalita
         '
-        Me.PanelDoppioClick.Controls.Add(Me.lblTitolo)
-        Me.PanelDoppioClick.Controls.Add(Me.btnStandard)
-        Me.PanelDoppioClick.Controls.Add(Me.btnMultidrop)
-        Me.PanelDoppioClick.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PanelDoppioClick.Location = New System.Drawing.Point(0, 0)
-        Me.PanelDoppioClick.Name = "PanelDoppioClick"
-        Me.PanelDoppioClick.PanelBackStyle = CType(50, ComponentFactory.Krypton.Toolkit.PaletteBackStyle)
-        Me.PanelDoppioClick.Size = New System.Drawing.Size(559, 261)
-        Me.PanelDoppioClick.TabIndex = 0
+        Me.PanelSceltaModalita.Controls.Add(Me.lblTitolo)
+        Me.PanelSceltaModalita.Controls.Add(Me.btnStandard)
+        Me.PanelSceltaModalita.Controls.Add(Me.btnMultidrop)
+        Me.PanelSceltaModalita.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PanelSceltaModalita.Location = New System.Drawing.Point(0, 0)
+        Me.PanelSceltaModalita.Name = "PanelSceltaModalita"
+        Me.PanelSceltaModalita.PanelBackStyle = CType(50, ComponentFactory.Krypton.Toolkit.PaletteBackStyle)
+        Me.PanelSceltaModalita.Size = New System.Drawing.Size(559, 261)
+        Me.PanelSceltaModalita.TabIndex = 0
         '
         'lblTitolo
         '
@@ -82,19 +82,19 @@ Partial Class frmSceltaModalita
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(559, 261)
-        Me.Controls.Add(Me.PanelDoppioClick)
+        Me.Controls.Add(Me.PanelSceltaModalita)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.Name = "frmSceltaModalita"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Scegli la Modalità :"
-        CType(Me.PanelDoppioClick, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.PanelDoppioClick.ResumeLayout(False)
+        CType(Me.PanelSceltaModalita, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelSceltaModalita.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents PanelDoppioClick As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents PanelSceltaModalita As ComponentFactory.Krypton.Toolkit.KryptonPanel
     Friend WithEvents btnMultidrop As ComponentFactory.Krypton.Toolkit.KryptonButton
     Friend WithEvents btnStandard As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents lblTitolo As System.Windows.Forms.Label

@@ -2,7 +2,7 @@ Imports System.Drawing.Drawing2D
 
 Public Class frmSplashScreen
 
-    Private Sub frmSplashScreen_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmSplashScreen_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' Runs once, on Shown; Refresh paints the picture before the main window loads.
         Me.Refresh()

@@ -64,7 +64,7 @@ Public Class frmTLG0404
 
         End If
 
-        AggiornaTestiDLC0808()
+        AggiornaTestiTLG0404()
 
         ' Carica Flg scheda Aggiornata
         FlgWrite = 4
@@ -74,7 +74,7 @@ Public Class frmTLG0404
 
     End Sub
 
-    Private Sub AggiornaTestiDLC0808()
+    Private Sub AggiornaTestiTLG0404()
         Me.Text = ResourcesLang(64)
         lblTitolo.Text = ResourcesLang(64)
         lblIndirizzo.Text = (ResourcesLang(142) & " : ")
@@ -94,9 +94,9 @@ Public Class frmTLG0404
 
     Private Sub TimerMsg_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMsg.Tick
 
-        Dim mystr1 As String
-        Dim mystr2 As String
-        Dim mynumber As Long
+        Dim BitInversi As String
+        Dim BitIngressi As String
+        Dim ValIngressi As Long
 
         ' Messagi di Scrittura
         If FlgWrite = 5 Then
@@ -143,23 +143,23 @@ Public Class frmTLG0404
         ' Aggiornamento Valori Ingressi
         lblValStato.Text = Inp_TLG_0404(0)
 
-        mystr1 = String.Empty
+        BitInversi = String.Empty
 
         ' Aggiornamento Valori Ingressi
         If Inp_TLG_0404(1) = String.Empty OrElse Inp_TLG_0404(1) = "Read Error" Then
-            mynumber = 0
+            ValIngressi = 0
         Else
-            mynumber = CLng(Inp_TLG_0404(1))
+            ValIngressi = CLng(Inp_TLG_0404(1))
         End If
         ' The loop runs at least once, so zero still gives "0"; the digits come out lowest bit
         ' first and are reversed below.
         Do
-            mystr1 = mystr1 & (mynumber Mod 2)
-            mynumber = mynumber \ 2
-        Loop While mynumber > 0
-        mystr2 = StrReverse(mystr1)
+            BitInversi = BitInversi & (ValIngressi Mod 2)
+            ValIngressi = ValIngressi \ 2
+        Loop While ValIngressi > 0
+        BitIngressi = StrReverse(BitInversi)
         ' Padding to 16 keeps Substring(12, 4) in range for small values.
-        mystr2 = mystr2.PadLeft(16, "0")
+        BitIngressi = BitIngressi.PadLeft(16, "0")
 
         If Inp_TLG_0404(1) = "Read Error" Then
 
@@ -180,12 +180,12 @@ Public Class frmTLG0404
 
             ' The last four characters are the four lowest bits, highest first; for example, 6
             ' becomes "0000000000000110", which shows "0110".
-            lblValInp.Text = mystr2.Substring(12, 4)
+            lblValInp.Text = BitIngressi.Substring(12, 4)
 
             ' Index 15 is bit 0, index 14 is bit 1 and index 13 is bit 2 of the input word.
-            lblValLucchetto.Text = " = " & mystr2.Substring(15, 1)
-            lblValManiglia.Text = " = " & mystr2.Substring(14, 1)
-            lblValFungo.Text = " = " & mystr2.Substring(13, 1)
+            lblValLucchetto.Text = " = " & BitIngressi.Substring(15, 1)
+            lblValManiglia.Text = " = " & BitIngressi.Substring(14, 1)
+            lblValFungo.Text = " = " & BitIngressi.Substring(13, 1)
 
             ' Characters 1 and 2 of the four are bits 2 and 1, so ON and OFF are enabled only when
             ' the emergency button and the handle inputs both read 1.

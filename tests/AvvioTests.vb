@@ -1,4 +1,4 @@
-' Start, Offline dialog, Settings, Structure, mode choice, options and help (jobs 1-4, 16, 17).
+' Start, Offline dialog, Settings, Structure, mode choice, options and help.
 Public Class AvvioTests
 
     <Fact>
@@ -85,7 +85,7 @@ Public Class AvvioTests
                  Dim prima As Color = Principale.PanelPrincipale.BackColor
                  Principale.tsmTemaSparkleOrange.PerformClick()
                  Assert.NotEqual(prima, Principale.PanelPrincipale.BackColor)
-                 Assert.Equal(Principale.PanelPrincipale.BackColor, Offline().PanelDoppioClick.BackColor)
+                 Assert.Equal(Principale.PanelPrincipale.BackColor, Offline().PanelOffline.BackColor)
                  Assert.Contains(ResourcesLang(5), Principale.tssTema.Text)
              End Sub)
         VelteRa.My.Settings.Reload()

@@ -1,5 +1,5 @@
 ' Serial jobs through the serial line stand-in: Modbus RTU, Kernel on serial, IEC101, the File
-' menu writes and multidrop (jobs 5, 9, 15), and the frame rules they rest on.
+' menu writes and multidrop, and the frame rules they rest on.
 Public Class SerialeTests
 
     Private Const REG_MODBUS As String = "1 30001 5" & vbLf & "1 30002 1200" & vbLf & "1 30003 65535" & vbLf &

@@ -1,4 +1,4 @@
-' Online jobs over TCP against the device stand-in: Kernel, Modbus TCP and IEC101 (jobs 5-8, 10-14).
+' Online jobs over TCP against the device stand-in: Kernel, Modbus TCP and IEC101.
 Public Class TcpTests
 
     Private Const REG_KERNEL As String = "1 3 5" & vbLf & "1 6 3" & vbLf & "1 256 1200" & vbLf & "1 257 65535" & vbLf &
