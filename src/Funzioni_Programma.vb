@@ -1035,7 +1035,7 @@ Module Funzioni_Programma
 
                     ' The 12-byte TCP reply (7-byte header, function, register, value) arrives as
                     ' 24 hex characters.
-                    CharToWait = If(Dimension = "WORD_WIDE", 24, 24)
+                    CharToWait = 24
                 End If
 
                 ScriviRigaLogModbus(True, Request)
@@ -1168,9 +1168,9 @@ Module Funzioni_Programma
                 End If
 
                 If My.Settings.Protocollo = 0 Then
-                    PattFound = If(tmp.Contains(CheckRisp), True, False)
+                    PattFound = tmp.Contains(CheckRisp)
                 Else
-                    PattFound = If(tmp.Length < CharToWait, False, True)
+                    PattFound = tmp.Length >= CharToWait
                 End If
 
             Loop While (((Now.Ticks - StartTime) < (TimeOutAttesa * 10000)) AndAlso (Not PattFound))
@@ -1235,9 +1235,9 @@ Module Funzioni_Programma
                 End If
 
                 If My.Settings.Protocollo = 0 Then
-                    PattFound = If(tmp.Contains(CheckRisp), True, False)
+                    PattFound = tmp.Contains(CheckRisp)
                 Else
-                    PattFound = If(tmp.Length < CharToWait, False, True)
+                    PattFound = tmp.Length >= CharToWait
                 End If
 
             Loop While (((Now.Ticks - StartTime) < (TimeOutAttesa * 10000)) AndAlso (Not PattFound))
@@ -1711,15 +1711,12 @@ Module Funzioni_Programma
     ''' Example: function 64 and address 5 in a fixed frame sum to 69.
     ''' </summary>
     Public Function CheckSumIEC(ByVal StartPack As Byte) As Byte
-        Dim res As Byte
         Dim Checksum As Integer = 0
 
         For sCnt As Integer = StartPack To ElencoByte.Count - 3
             Checksum += ElencoByte(sCnt)
         Next
-        res = CByte(Checksum Mod 256)
-
-        CheckSumIEC = res
+        CheckSumIEC = CByte(Checksum Mod 256)
     End Function
 
     ''' <summary>

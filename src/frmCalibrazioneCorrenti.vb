@@ -4,7 +4,7 @@ Public Class frmCalibrazioneCorrenti
 
     Private Sub frmCalibrazioneCorrenti_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Icona della Form
-        Me.Icon = My.Resources.Resources.VelteRa
+        Me.Icon = My.Resources.VelteRa
 
         ' Push sui testi in base alla lingua impostata
         AggiornaTestiCalCorrenti()
@@ -121,7 +121,6 @@ Public Class frmCalibrazioneCorrenti
 
     ' aggiunge a una Textbox gestori eventi che consentono di inserire SOLO cifre, e limita la lunghezza del valore inserito
     Private Sub AggiungiEventiTextBox(ByVal Ctrl As Control)
-        Dim cmb As TextBox = CType(Ctrl, TextBox)
         AddHandler Ctrl.TextChanged, AddressOf Controls_TextChanged
         AddHandler Ctrl.KeyDown, AddressOf Controls_KeyDown
     End Sub
@@ -158,7 +157,6 @@ Public Class frmCalibrazioneCorrenti
                 txt.Text = MaxVal.ToString
             End If
         Catch ex As Exception
-            MaxVal = 0
             MessageBox.Show(ex.Message, ResourcesLang(22), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

@@ -239,7 +239,6 @@ Public Class frmImpostazioni
     ''' </summary>
     Private Sub AggiungiEventiKryptonTextBox(ByVal Ctrl As Control)
 
-        Dim ctrlText As ComponentFactory.Krypton.Toolkit.KryptonTextBox = DirectCast(Ctrl, ComponentFactory.Krypton.Toolkit.KryptonTextBox)
         AddHandler Ctrl.GotFocus, AddressOf Controls_GotFocus_Click
         AddHandler Ctrl.MouseClick, AddressOf Controls_GotFocus_Click
         AddHandler Ctrl.Click, AddressOf Controls_GotFocus_Click
@@ -325,12 +324,7 @@ Public Class frmImpostazioni
                 End If
             End If
 
-            Exit Sub
-
-
         Catch ex As Exception
-
-            MaxVal = 0
 
             MessageBox.Show(ex.Message, ResourcesLang(22), MessageBoxButtons.OK, MessageBoxIcon.Error)
 

@@ -1,5 +1,4 @@
 Imports ComponentFactory.Krypton.Toolkit
-Imports System.Runtime.InteropServices
 Partial Public Class frmMain
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
@@ -29,7 +28,6 @@ Partial Public Class frmMain
     ''' Add events for Krypton TextBox
     ''' </summary>
     Private Sub AggiungiEventiKryptonTextBox(ByVal Ctrl As Control)
-        Dim KTextBox As KryptonTextBox = DirectCast(Ctrl, KryptonTextBox)
         ' Focus and both click events select all the text, so a click on a box that already has
         ' focus still selects everything.
         AddHandler Ctrl.GotFocus, AddressOf Controls_GotFocus_Click
@@ -79,7 +77,6 @@ Partial Public Class frmMain
                 MyNumericText.Text = Valore.ToString()
             End If
         Catch ex As Exception
-            Valore = 0
             MessageBox.Show(ex.Message, Variabili_Costanti.ResourcesLang(22), MessageBoxButtons.OK,
                         MessageBoxIcon.Error)
         End Try

@@ -1,8 +1,3 @@
-Imports System.IO.Ports
-Imports System.Threading
-Imports STLibrary
-Imports System.ComponentModel
-Imports Microsoft.Win32
 Imports ComponentFactory.Krypton.Toolkit
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>

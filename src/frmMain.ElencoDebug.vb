@@ -28,7 +28,7 @@ Partial Public Class frmMain
                 dgvInputs.Rows.Add(My.Settings.Num_Slave + 1)
 
                 For Each rownumrow As DataGridViewRow In dgvInputs.Rows
-                    dgvInputs.Rows(rownumrow.Index).Height = 35
+                    rownumrow.Height = 35
 
                     ' From 16 slaves up, every row takes its channel count from Num_Canali(0).
                     ' Below 16, Num_Canali needs at least Num_Slave + 1 entries, or the index is
@@ -79,15 +79,15 @@ Partial Public Class frmMain
                     NumData = ArrayNumChans(RealNumChans) + If((My.Settings.Type_Slave = 2), 6, 5)
                 Case "CheckButtonStatoFusibili"
                     ' Both unit types use the same start address here.
-                    FirstData_KER = If((My.Settings.Type_Slave = 2), 6, 6)
+                    FirstData_KER = 6
                     FirstData_MOD = 30034
                     NumData = 2
                 Case "CheckButtonUserMemory"
-                    FirstData_KER = If((My.Settings.Type_Slave = 2), 976, 976)
+                    FirstData_KER = 976
                     FirstData_MOD = 40101
                     NumData = 8
                 Case "CheckButtonInfoScheda"
-                    FirstData_KER = If((My.Settings.Type_Slave = 2), 1014, 1014)
+                    FirstData_KER = 1014
                     FirstData_MOD = 30201
                     NumData = 11
             End Select
@@ -127,7 +127,7 @@ Partial Public Class frmMain
 
             For Each rownumrow As DataGridViewRow In dgvSlave.Rows
 
-                dgvSlave.Rows(rownumrow.Index).Height = 35
+                rownumrow.Height = 35
 
                 dgvSlave(1, rownumrow.Index).Value = String.Empty
                 ' Column 1 is emptied and marked yellow on every row, whatever the category.

@@ -1,13 +1,5 @@
-Imports System
-Imports System.Drawing
 Imports System.IO
-Imports System.Math
 Imports System.Threading
-Imports System.Net.Sockets
-Imports System.Windows.Forms
-Imports System.Threading.Timer
-Imports System.Runtime.InteropServices
-Imports System.ComponentModel.ByteConverter
 Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class frmMain
@@ -26,7 +18,7 @@ Partial Public Class frmMain
             ' system default. DirSalva is not updated here.
             _SaveFileDialog.InitialDirectory = If(My.Settings.DirSalva = String.Empty, String.Empty, Path.GetDirectoryName(My.Settings.DirSalva))
             _SaveFileDialog.Filter = ResourcesLang(58) & " (*.txt)|*.txt|" & ResourcesLang(67) & " (*.*)|*.*"
-            _SaveFileDialog.FilterIndex = If(My.Settings.DirSalva.ToUpper.EndsWith(".TXT"), 1, 1)
+            _SaveFileDialog.FilterIndex = 1
             _SaveFileDialog.RestoreDirectory = False
             _SaveFileDialog.OverwritePrompt = True
 
@@ -334,7 +326,7 @@ Partial Public Class frmMain
                                             ' numeric here, or CInt throws into the Catch.
                                             Num = CInt(ValueDATA(idx))
                                             If Num > Int16.MaxValue Then
-                                                Stringa = CType(Num - (UInt16.MaxValue + 1), Integer).ToString   ' Da Negativo
+                                                Stringa = (Num - (UInt16.MaxValue + 1)).ToString   ' Da Negativo
                                             Else
                                                 Stringa = ValueDATA(idx)
                                             End If
@@ -540,13 +532,7 @@ Partial Public Class frmMain
 
     Private Sub tsmHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmHelp.Click
 
-        Dim pathtoapp As String = String.Empty
-
-        If My.Settings.LinguaPC = 0 Then
-            pathtoapp = WorkDirectory & "\PDF\Help_VelteRa_ENG.pdf"
-        Else
-            pathtoapp = WorkDirectory & "\PDF\Help_VelteRa_ENG.pdf"
-        End If
+        Dim pathtoapp As String = WorkDirectory & "\PDF\Help_VelteRa_ENG.pdf"
 
         Try
             ' Any failure to open the file is shown, not raised.

@@ -1,8 +1,4 @@
-Imports System.Threading
-Imports System.IO.Ports
 Imports System.IO
-Imports System.Data.OleDb
-Imports System.Runtime.InteropServices
 Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class frmMain
@@ -29,10 +25,10 @@ Partial Public Class frmMain
 
         ' aggiorna lo stato degli oggetti menu' della lingua selezionata
         ' in base alle impostazioni specificate
-        tsmItaliano.Checked = If(My.Settings.LinguaPC = 0, True, False)
-        tsmInglese.Checked = If(My.Settings.LinguaPC = 1, True, False)
-        tsmPolacco.Checked = If(My.Settings.LinguaPC = 2, True, False)
-        tsmTedesco.Checked = If(My.Settings.LinguaPC = 3, True, False)
+        tsmItaliano.Checked = My.Settings.LinguaPC = 0
+        tsmInglese.Checked = My.Settings.LinguaPC = 1
+        tsmPolacco.Checked = My.Settings.LinguaPC = 2
+        tsmTedesco.Checked = My.Settings.LinguaPC = 3
 
         ' se i temi sono stati abilitati nel file app.manifest
         ' puo' essere invocata la seguente funzione per cambiare
@@ -106,7 +102,7 @@ Partial Public Class frmMain
         frmOffline.ShowDialog()
 
         ' abilita o disattiva il pulsante per il controllo degli stati hw della slave
-        CheckButtonStatoFusibili.Enabled = If(My.Settings.Type_Slave = 2, False, True)
+        CheckButtonStatoFusibili.Enabled = My.Settings.Type_Slave <> 2
 
 
         ' Building the tree selects the first slave node, which raises AfterSelect and sets
@@ -399,8 +395,6 @@ Partial Public Class frmMain
             Dim nodoMaster As System.Windows.Forms.TreeNode
             nodoMaster = TreeViewStruttura.Nodes(0)
 
-            ' idx is never used.
-            Dim idx As Integer = 0
             ' ricerca degli apparati
             For slave As Integer = 0 To My.Settings.Num_Slave
 
@@ -409,10 +403,10 @@ Partial Public Class frmMain
                 ' change together.
                 If My.Settings.Num_Slave >= 16 Then
                     ' configurazione generica
-                    nodoMaster.Nodes.Add(ResourcesLang(54) & " [" & ArrayNumChans(Num_Canali(0)).ToString.PadLeft(2, "0"c) & " CH] " & "Addr." & (slave + 0 + My.Settings.Addr_Slave).ToString())
+                    nodoMaster.Nodes.Add(ResourcesLang(54) & " [" & ArrayNumChans(Num_Canali(0)).ToString.PadLeft(2, "0"c) & " CH] " & "Addr." & (slave + My.Settings.Addr_Slave).ToString())
                 Else
                     ' variabile
-                    nodoMaster.Nodes.Add(ResourcesLang(54) & " [" & ArrayNumChans(Num_Canali(slave)).ToString.PadLeft(2, "0"c) & " CH] " & "Addr." & (slave + 0 + My.Settings.Addr_Slave).ToString())
+                    nodoMaster.Nodes.Add(ResourcesLang(54) & " [" & ArrayNumChans(Num_Canali(slave)).ToString.PadLeft(2, "0"c) & " CH] " & "Addr." & (slave + My.Settings.Addr_Slave).ToString())
                 End If
 
                 ' The last node added is always the one for the current slave.
@@ -478,7 +472,7 @@ Partial Public Class frmMain
                     ' When a space follows, the digits are read from two characters after the dot
                     ' up to that space, so this form expects exactly one character between the dot
                     ' and the number.
-                    NumSlaveSel = (If(Idx2 < 0, 0, CInt(.Substring(Idx + 2, Idx2 - Idx - 2))) - My.Settings.Addr_Slave)
+                    NumSlaveSel = CInt(.Substring(Idx + 2, Idx2 - Idx - 2)) - My.Settings.Addr_Slave
                 End If
             End With
 
@@ -576,8 +570,6 @@ ExitProcSel:
 
     ' cliccking in cells - start edit mode
     Private Sub dgvSlave_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSlave.CellClick
-
-        Dim dgv As DataGridView = DirectCast(sender, DataGridView)
 
         ' Check if the device header were clicked for modification
         If e.RowIndex < 0 Then Exit Sub

@@ -5,10 +5,10 @@ Public Class frmOffline
         Me.BringToFront()
 
         'RIPRISTINO LA LINGUA
-        tsmItaliano.Checked = If(My.Settings.LinguaPC = 0, True, False)
-        tsmInglese.Checked = If(My.Settings.LinguaPC = 1, True, False)
-        tsmPolacco.Checked = If(My.Settings.LinguaPC = 2, True, False)
-        tsmTedesco.Checked = If(My.Settings.LinguaPC = 3, True, False)
+        tsmItaliano.Checked = My.Settings.LinguaPC = 0
+        tsmInglese.Checked = My.Settings.LinguaPC = 1
+        tsmPolacco.Checked = My.Settings.LinguaPC = 2
+        tsmTedesco.Checked = My.Settings.LinguaPC = 3
 
         frmMain.tssLabelStato.Text = String.Empty
         frmMain.tssLabelStato.Image = Nothing
@@ -43,10 +43,10 @@ Public Class frmOffline
         AggiornaLingua(False)
         AggiornaTestiOffline()
 
-        frmMain.tsmItaliano.Checked = If(My.Settings.LinguaPC = 0, True, False)
-        frmMain.tsmInglese.Checked = If(My.Settings.LinguaPC = 1, True, False)
-        frmMain.tsmPolacco.Checked = If(My.Settings.LinguaPC = 2, True, False)
-        frmMain.tsmTedesco.Checked = If(My.Settings.LinguaPC = 3, True, False)
+        frmMain.tsmItaliano.Checked = My.Settings.LinguaPC = 0
+        frmMain.tsmInglese.Checked = My.Settings.LinguaPC = 1
+        frmMain.tsmPolacco.Checked = My.Settings.LinguaPC = 2
+        frmMain.tsmTedesco.Checked = My.Settings.LinguaPC = 3
     End Sub
 
     ''' <summary>

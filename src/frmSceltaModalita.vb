@@ -23,9 +23,9 @@ Public Class frmSceltaModalita
 
         Select Case e.KeyCode
             Case Keys.S
-                Call btnStandard_Click(sender, e)
+                btnStandard_Click(sender, e)
             Case Keys.M
-                Call btnMultidrop_Click(sender, e)
+                btnMultidrop_Click(sender, e)
         End Select
 
     End Sub

@@ -1,5 +1,3 @@
-Imports System.Drawing.Drawing2D
-
 Public Class frmSplashScreen
 
     Private Sub frmSplashScreen_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown

@@ -211,12 +211,12 @@ Public Class frmTLG0404
     Private Sub btnOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnON.Click
 
         If My.Settings.Protocollo = 0 Then
-            IdWrite = CInt("1005")
+            IdWrite = 1005
         Else
-            IdWrite = CInt("40001")
+            IdWrite = 40001
         End If
         ' The ON and OFF values differ only by 1.
-        WriteVal = CLng("44033")
+        WriteVal = 44033
         ' The wait form is shown only while FlgWrite is 5, so new-value writes, which use 6, show
         ' none.
         FlgWrite = 5
@@ -226,12 +226,12 @@ Public Class frmTLG0404
     Private Sub btnOFF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOFF.Click
 
         If My.Settings.Protocollo = 0 Then
-            IdWrite = CInt("1005")
+            IdWrite = 1005
         Else
-            IdWrite = CInt("40001")
+            IdWrite = 40001
         End If
 
-        WriteVal = CLng("44032")
+        WriteVal = 44032
         FlgWrite = 5
 
     End Sub
@@ -239,9 +239,9 @@ Public Class frmTLG0404
     Private Sub btnNewVal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewVal.Click
 
         If My.Settings.Protocollo = 0 Then
-            IdWrite = CInt("1006")
+            IdWrite = 1006
         Else
-            IdWrite = CInt("40002")
+            IdWrite = 40002
         End If
         MaxValInput = 65535
         Titolo = ResourcesLang(85)
