@@ -21,15 +21,15 @@ Module Funzioni_Programma
         FlgOnLoad = True
         Dim PathStringa As String
         Select Case My.Settings.LinguaPC
-            Case 0
-                PathStringa = WorkDirectory & "\Languages\Italiano.txt"
-            Case 1
-                PathStringa = WorkDirectory & "\Languages\Inglese.txt"
-            Case 2
-                PathStringa = WorkDirectory & "\Languages\Polacco.txt"
+            Case IDLINGUA.ITALIANO
+                PathStringa = WorkDirectory & DIRECTORY_ITA
+            Case IDLINGUA.INGLESE
+                PathStringa = WorkDirectory & DIRECTORY_ING
+            Case IDLINGUA.POLACCO
+                PathStringa = WorkDirectory & DIRECTORY_POL
             ' Any LinguaPC other than 0 to 2 loads the German file.
             Case Else
-                PathStringa = WorkDirectory & "\Languages\Tedesco.txt"
+                PathStringa = WorkDirectory & DIRECTORY_TED
         End Select
 
         If Not File.Exists(PathStringa) Then
@@ -64,13 +64,13 @@ Module Funzioni_Programma
 
             With My.Forms.frmMain
                 Select Case My.Settings.LinguaPC
-                    Case 0
+                    Case IDLINGUA.ITALIANO
                         .tssLabelFlag.Image = My.Resources.ITA
-                    Case 1
+                    Case IDLINGUA.INGLESE
                         .tssLabelFlag.Image = My.Resources.ING
-                    Case 2
+                    Case IDLINGUA.POLACCO
                         .tssLabelFlag.Image = My.Resources.POL
-                    Case 3
+                    Case IDLINGUA.TEDESCO
                         .tssLabelFlag.Image = My.Resources.TED
                 End Select
                 .buttonSpecTabella.Text = ResourcesLang.Item(100)
@@ -167,7 +167,7 @@ Module Funzioni_Programma
 
                 ' Icone 0 selects 32x32 images from Icone_32; any other value selects 16x16 from
                 ' Icone_16. A missing file throws, and the images after it are left unchanged.
-                If DimIcone = 0 Then
+                If DimIcone = ICONE_GRANDI Then
                     .MenuStripMain.ImageScalingSize = New Size(32, 32)
                     DimStr = "\Icone_32"
                 Else
@@ -226,23 +226,23 @@ Module Funzioni_Programma
                     .tssLabelCOM.Image = My.Resources.Remote
                 End If
 
-                .tssIcone.Text = ResourcesLang.Item(16) & " : " & If(My.Settings.Icone = 0, ResourcesLang.Item(17), ResourcesLang.Item(18))
+                .tssIcone.Text = ResourcesLang.Item(16) & " : " & If(My.Settings.Icone = ICONE_GRANDI, ResourcesLang.Item(17), ResourcesLang.Item(18))
 
                 ' Tema 0 to 6 map to texts 2 to 8; any other value uses text 9.
                 Select Case My.Settings.Tema
-                    Case 0
+                    Case TEMI.BLUE
                         .tssTema.Text = ResourcesLang.Item(1) & " : " & ResourcesLang.Item(2)
-                    Case 1
+                    Case TEMI.SILVER
                         .tssTema.Text = ResourcesLang.Item(1) & " : " & ResourcesLang.Item(3)
-                    Case 2
+                    Case TEMI.BLACK
                         .tssTema.Text = ResourcesLang.Item(1) & " : " & ResourcesLang.Item(4)
-                    Case 3
+                    Case TEMI.SPARKLEORANGE
                         .tssTema.Text = ResourcesLang.Item(1) & " : " & ResourcesLang.Item(5)
-                    Case 4
+                    Case TEMI.SPARKLEPURPLE
                         .tssTema.Text = ResourcesLang.Item(1) & " : " & ResourcesLang.Item(6)
-                    Case 5
+                    Case TEMI.SPARKLEBLUE
                         .tssTema.Text = ResourcesLang.Item(1) & " : " & ResourcesLang.Item(7)
-                    Case 6
+                    Case TEMI.SYSTEM
                         .tssTema.Text = ResourcesLang.Item(1) & " : " & ResourcesLang.Item(8)
                     Case Else
                         .tssTema.Text = ResourcesLang.Item(1) & " : " & ResourcesLang.Item(9)
@@ -263,7 +263,7 @@ Module Funzioni_Programma
         RealNumChans = Num_Canali(0)
 
         ' 35 entries, indexes 0 to 34.
-        ReDim Preserve ValueDATA(34)
+        ReDim Preserve ValueDATA(NUM_VALORI - 1)
         For i = 0 To ValueDATA.Count - 1
             ValueDATA(i) = String.Empty
         Next
@@ -288,19 +288,19 @@ Module Funzioni_Programma
         AggiornaStatusStripMain() 'Aggiorno informazioni sullo StatusStrip
 
         ' Visible and enabled only for a serial link whose protocol is not IEC101 (2).
-        frmMain.tsmSogliaCorrente.Enabled = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
-        frmMain.tsmSogliaCorrente.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
-        frmMain.tsmSogliaTensione.Enabled = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
-        frmMain.tsmSogliaTensione.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
-        frmMain.ToolStripSeparator3.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
+        frmMain.tsmSogliaCorrente.Enabled = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
+        frmMain.tsmSogliaCorrente.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
+        frmMain.tsmSogliaTensione.Enabled = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
+        frmMain.tsmSogliaTensione.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
+        frmMain.ToolStripSeparator3.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
 
-        frmMain.tsmCambiaParità.Enabled = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
-        frmMain.tsmCambiaParità.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
-        frmMain.ToolStripSeparator1.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
+        frmMain.tsmCambiaParità.Enabled = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
+        frmMain.tsmCambiaParità.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
+        frmMain.ToolStripSeparator1.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
 
-        frmMain.tsmAbilitazioneScrittura.Enabled = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
-        frmMain.tsmAbilitazioneScrittura.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
-        frmMain.ToolStripSeparator2.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = 2))
+        frmMain.tsmAbilitazioneScrittura.Enabled = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
+        frmMain.tsmAbilitazioneScrittura.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
+        frmMain.ToolStripSeparator2.Visible = Not (Not My.Settings.Ser_Rem OrElse (My.Settings.Protocollo = PROT.IEC101))
 
         frmMain.btnResetCOM.Visible = FlgMultidrop
 
@@ -330,7 +330,7 @@ Module Funzioni_Programma
         frmMain.buttonSpecTabella.Checked = ButtonCheckState.Unchecked
 
         frmMain.CheckButtonInstCurr.Checked = True 'Stampo valore Disponibile
-        frmMain.CheckButtonStatoFusibili.Enabled = Not My.Settings.Type_Slave = 2
+        frmMain.CheckButtonStatoFusibili.Enabled = Not My.Settings.Type_Slave = TYPE.ST1
 
         frmMain.dgvSlave.BringToFront()
 
@@ -347,7 +347,7 @@ Module Funzioni_Programma
         frmMain.TimerLog.Enabled = True
 
         'Inizializzo valori etichetta INPUTS e timer di scansione di eventi spontanei
-        If My.Settings.Protocollo = 2 Then
+        If My.Settings.Protocollo = PROT.IEC101 Then
             frmMain.lblInputs.Text = ResourcesLang.Item(105) & " :"
             frmMain.TimerIEC.Enabled = True
         Else
@@ -379,7 +379,7 @@ Module Funzioni_Programma
                     LabelStato = ResourcesLang.Item(106) 'In Pausa
                 End If
 
-                If My.Settings.Protocollo = 2 Then 'GESTIONE FASI SERIALI IEC101
+                If My.Settings.Protocollo = PROT.IEC101 Then 'GESTIONE FASI SERIALI IEC101
                     If Not FlgPause Then
                         FasiIEC()
                     End If
@@ -456,7 +456,7 @@ Module Funzioni_Programma
                                     ' Written first on each slave. Kernel framing maps 40100 to
                                     ' register 9, and with FlgAutoCal set Scrivi uses these
                                     ' addresses as given, not as row indexes.
-                                    IdWrite = 40100
+                                    IdWrite = WRITE_ENA
                                     WriteVal = 21845
                                     If Not Scrivi(IdWrite, WriteVal, COM_Slave(NumSlaveSel), True, NumSlaveSel) Then
                                         NumSlaveSel = AutoCalNumSlaveSel
@@ -464,11 +464,11 @@ Module Funzioni_Programma
                                     End If
                                     Threading.Thread.Sleep(My.Settings.TimeScan)
                                     For CntCalCh = CalDa_CH To CalA_CH
-                                        If My.Settings.Protocollo = 0 Then
+                                        If My.Settings.Protocollo = PROT.KERNEL Then
                                             ' Each channel's register is base plus channel number.
                                             ' Example: Modbus channel 2 writes offset 40004, then
                                             ' gain 40054.
-                                            IdWrite = If(My.Settings.Type_Slave <> 2, 880, 544) 'Scrive offset canale inizio
+                                            IdWrite = If(My.Settings.Type_Slave <> TYPE.ST1, 880, 544) 'Scrive offset canale inizio
                                         Else
                                             IdWrite = 40002
                                         End If
@@ -480,8 +480,8 @@ Module Funzioni_Programma
                                         End If
                                         Threading.Thread.Sleep(My.Settings.TimeScan)
 
-                                        If My.Settings.Protocollo = 0 Then
-                                            IdWrite = If(My.Settings.Type_Slave <> 2, 928, 592) 'Scrive guadagno canale inizio
+                                        If My.Settings.Protocollo = PROT.KERNEL Then
+                                            IdWrite = If(My.Settings.Type_Slave <> TYPE.ST1, 928, 592) 'Scrive guadagno canale inizio
                                         Else
                                             IdWrite = 40052
                                         End If
@@ -659,9 +659,9 @@ Module Funzioni_Programma
     ''' </summary>
     Private Function CheckDataAddr(ByVal i As Integer) As Integer
         'Definizione indirizzo in base al numero associato al canale
-        If My.Settings.Protocollo = 0 Then
+        If My.Settings.Protocollo = PROT.KERNEL Then
             If i = NumData Then
-                CheckDataAddr = If(My.Settings.Type_Slave <> 2, 3, 49) 'Indirizzo Info scheda
+                CheckDataAddr = If(My.Settings.Type_Slave <> TYPE.ST1, 3, 49) 'Indirizzo Info scheda
                 Exit Function
             Else
                 CheckDataAddr = FirstData_KER + i 'Assegnazione indirizzo STD
@@ -680,8 +680,8 @@ Module Funzioni_Programma
             Case "CheckButtonOffsetCurr"
                 If i >= ArrayNumChans(RealNumChans) Then
                     OffsetCurr = 0
-                    If My.Settings.Protocollo = 0 Then
-                        OffsetCurr = If(My.Settings.Type_Slave <> 2, 910, 574)
+                    If My.Settings.Protocollo = PROT.KERNEL Then
+                        OffsetCurr = If(My.Settings.Type_Slave <> TYPE.ST1, 910, 574)
                     Else
                         OffsetCurr = 40038
                     End If
@@ -696,8 +696,8 @@ Module Funzioni_Programma
             Case "CheckButtonGuadagnoCurr"
                 If i >= ArrayNumChans(RealNumChans) Then 'Se sono nel giro dei CT calcolo indirizzo GAIN CURRENT
                     GainCurrent = 0
-                    If My.Settings.Protocollo = 0 Then
-                        GainCurrent = If(My.Settings.Type_Slave <> 2, 960, 624)
+                    If My.Settings.Protocollo = PROT.KERNEL Then
+                        GainCurrent = If(My.Settings.Type_Slave <> TYPE.ST1, 960, 624)
                     Else
                         GainCurrent = 40090
                     End If
@@ -712,16 +712,16 @@ Module Funzioni_Programma
                 ' Type_Slave other than 2 rows above 4 skip one more. Example with Type_Slave 1:
                 ' row 5 reads base + 7.
                 If i = 8 Then
-                    CheckDataAddr = If(My.Settings.Protocollo = 0, 770, 40036)
+                    CheckDataAddr = If(My.Settings.Protocollo = PROT.KERNEL, 770, PARITY)
                 ElseIf i = 9 Then
-                    CheckDataAddr = If(My.Settings.Protocollo = 0, 774, 40047)
+                    CheckDataAddr = If(My.Settings.Protocollo = PROT.KERNEL, 774, CURRENT_THRESHOLD)
                 ElseIf i = 10 Then
-                    CheckDataAddr = If(My.Settings.Protocollo = 0, 775, 40048)
+                    CheckDataAddr = If(My.Settings.Protocollo = PROT.KERNEL, 775, VOLTAGE_THRESHOLD)
                 Else
                     If i > 0 Then
                         CheckDataAddr = CheckDataAddr + 1
                     End If
-                    If (My.Settings.Type_Slave <> 2) Then
+                    If (My.Settings.Type_Slave <> TYPE.ST1) Then
                         If i > 4 Then
                             CheckDataAddr = CheckDataAddr + 1
                         End If
@@ -753,9 +753,9 @@ Module Funzioni_Programma
 
             ReadData = ReadAddress(DataAddress, "WORD_WIDE", COM_Slave(SlaveSelected), SlaveSelected) 'Leggo dato
             If ReadData <> "Read Error" Then
-                If My.Settings.Protocollo = 0 Then
+                If My.Settings.Protocollo = PROT.KERNEL Then
                     LabelStato = ResourcesLang.Item(61) & " " & ResourcesLang.Item(49) & " : KERNEL"
-                ElseIf My.Settings.Protocollo = 1 Then 'Linea MODBUS
+                ElseIf My.Settings.Protocollo = PROT.MODBUS Then 'Linea MODBUS
                     LabelStato = ResourcesLang.Item(61) & " " & ResourcesLang.Item(49) & " : MODBUS"
                 Else
                     LabelStato = ResourcesLang.Item(61) & " " & ResourcesLang.Item(49) & " : IEC101"
@@ -816,7 +816,7 @@ Module Funzioni_Programma
                 DataAddress = i
             Else
                 Select Case i
-                    Case 40036, 40100, 40047, 40048
+                    Case PARITY, WRITE_ENA, CURRENT_THRESHOLD, VOLTAGE_THRESHOLD
                         DataAddress = i
                     Case Else
                         DataAddress = CheckDataAddr(i) 'Aggiorno indirizzo STD secondo comando
@@ -871,13 +871,13 @@ Module Funzioni_Programma
             ' The slave address is Addr_Slave plus the multidrop index, so index 2 with base 1 is
             ' sent as "03".
             AddrHex = Hex(My.Settings.Addr_Slave + SlaveSelected).PadLeft(2, "0")
-            If My.Settings.Protocollo = 0 Then 'Protocollo KERNEL
+            If My.Settings.Protocollo = PROT.KERNEL Then 'Protocollo KERNEL
                 ' Kernel read body: two hex digits of slave address, "d", four hex digits of
                 ' register, then "01" for one word or "02" for two. Example: slave 1, register 3
-                ' gives "01d000301", sent as Chr(2) "01d000301E9" Chr(3).
+                ' gives "01d000301", sent as Chr(STX) "01d000301E9" Chr(ETX).
                 StrTX = AddrHex & "d" & Hex(Address).PadLeft(4, "0") & If(Dimension = "WORD_WIDE", "01", "02")
                 'aggiungo pacchetto in E.S.C.
-                StrTX = Chr(2) & StrTX & CalcolaCheck(StrTX) & Chr(3)
+                StrTX = Chr(STX) & StrTX & CalcolaCheck(StrTX) & Chr(ETX)
 
                 ScriviRigaLogKernel(True, StrTX)
             Else
@@ -925,14 +925,14 @@ Module Funzioni_Programma
             ReadValue = InvioDati(StrTX, COM_Used)
 
             Dim StartPack, CntStart As Integer
-            If My.Settings.Protocollo = 0 Then 'Protocollo KERNEL
+            If My.Settings.Protocollo = PROT.KERNEL Then 'Protocollo KERNEL
                 ScriviRigaLogKernel(False, ReadValue)
-                StartPack = ReadValue.IndexOf(Chr(2))
+                StartPack = ReadValue.IndexOf(Chr(STX))
                 CntStart = 0
             Else
                 ScriviRigaLogModbus(False, ReadValue)
                 ' A Modbus reply is judged only by length: fewer characters than CharToWait is a
-                ' read error. A Kernel reply must contain Chr(2), so an index of -1 fails.
+                ' read error. A Kernel reply must contain Chr(STX), so an index of -1 fails.
                 StartPack = ReadValue.Length
                 CntStart = CharToWait
             End If
@@ -940,7 +940,7 @@ Module Funzioni_Programma
             If (StartPack < CntStart) Then
                 ReadValue = "Read Error"
             Else
-                If My.Settings.Protocollo = 0 Then 'Protocollo KERNEL
+                If My.Settings.Protocollo = PROT.KERNEL Then 'Protocollo KERNEL
                     If Dimension = "WORD_WIDE" Then 'WORD_WIDE
                         ReadValue = If(ReadValue.Length >= 8, ReadValue.Substring(StartPack + 1, 4), "Read Error")
                     Else 'DOUBLE
@@ -999,15 +999,15 @@ Module Funzioni_Programma
 
             Dim AddrHex, StartModbus, Request As String
             AddrHex = Hex(My.Settings.Addr_Slave + SlaveSelected).PadLeft(2, "0")
-            If My.Settings.Protocollo = 0 Then 'Protocollo KERNEL
+            If My.Settings.Protocollo = PROT.KERNEL Then 'Protocollo KERNEL
                 'Conversione indirizzi MODBUS in indirizzi KERNEL
                 If Address = "40036" Then Address = "770"
                 If Address = "40100" Then Address = "9"
                 If Address = "40047" Then Address = "774"
                 If Address = "40048" Then Address = "775"
                 'scrittura memoria programma
-                StrDatiTX = AddrHex & "D" & Hex(Address).PadLeft(4, "0") & CampoDati & Chr(4)
-                StrDatiTX = Chr(2) & StrDatiTX & CalcolaCheck(StrDatiTX) & Chr(3)
+                StrDatiTX = AddrHex & "D" & Hex(Address).PadLeft(4, "0") & CampoDati & Chr(EOT)
+                StrDatiTX = Chr(STX) & StrDatiTX & CalcolaCheck(StrDatiTX) & Chr(ETX)
 
                 ScriviRigaLogKernel(True, StrDatiTX)
             Else
@@ -1044,9 +1044,9 @@ Module Funzioni_Programma
             RxValue = InvioDati(StrDatiTX, COM_Used)
 
             Dim StartPack, CntStart As Integer
-            If My.Settings.Protocollo = 0 Then 'Protocollo KERNEL
+            If My.Settings.Protocollo = PROT.KERNEL Then 'Protocollo KERNEL
                 ScriviRigaLogKernel(False, RxValue)
-                StartPack = RxValue.IndexOf(Chr(2))
+                StartPack = RxValue.IndexOf(Chr(STX))
                 CntStart = 0
             Else
                 ScriviRigaLogModbus(False, RxValue)
@@ -1056,9 +1056,9 @@ Module Funzioni_Programma
 
             If (StartPack < CntStart) Then
                 RxValue = "Write Error"
-            ElseIf My.Settings.Protocollo = 0 Then
+            ElseIf My.Settings.Protocollo = PROT.KERNEL Then
                 'ritorno scrittura (valido anche per lettura)
-                RxValue = If(RxValue.Contains(Chr(6)), "Write OK", "Write Error")
+                RxValue = If(RxValue.Contains(Chr(ACK)), "Write OK", "Write Error")
             Else
                 If Not My.Settings.Ser_Rem Then 'TCP
                     ' Characters 14 to 19 hold the function code and register echoed after the
@@ -1096,7 +1096,7 @@ Module Funzioni_Programma
         If (My.Settings.Ser_Rem = False) Then
             ' Kernel frames go out as their ASCII text. Modbus and IEC101 frames go out from
             ' ElencoByte, which must already hold the encoded request.
-            If My.Settings.Protocollo = 0 Then 'invio ASCII su TCP solo per protocollo KERNEL!!!
+            If My.Settings.Protocollo = PROT.KERNEL Then 'invio ASCII su TCP solo per protocollo KERNEL!!!
                 Dim outStream As Byte() = System.Text.Encoding.ASCII.GetBytes(sTmp)
                 ServerStream.Write(outStream, 0, outStream.Length)
             Else 'MODBUS TCP
@@ -1105,34 +1105,34 @@ Module Funzioni_Programma
 
             ServerStream.Flush()
 
-            ' TCP waits up to 10 s and serial up to 1.5 s. Both stop early on Chr(3) for Kernel,
+            ' TCP waits up to 10 s and serial up to 1.5 s. Both stop early on Chr(ETX) for Kernel,
             ' or once CharToWait characters have arrived otherwise.
-            Return AttesaStringaRemoto(Chr(3), True, 10000, String.Empty)
+            Return AttesaStringaRemoto(Chr(ETX), True, 10000, String.Empty)
         Else
 
             If COM_Used = 0 Then
                 ' Stale input is dropped before sending, so the wait below only counts the reply
                 ' to this request.
                 ComRS232_1.DiscardInBuffer() 'Scarico buffer in lettura
-                ComRS232_1.ReadTimeout = 1500 'TimeOut in lettura 1,5 secondi
-                ComRS232_1.WriteTimeout = 1500
-                If My.Settings.Protocollo = 0 Then
+                ComRS232_1.ReadTimeout = READ_TIMEOUT_SER 'TimeOut in lettura 1,5 secondi
+                ComRS232_1.WriteTimeout = WRITE_TIMEOUT_SER
+                If My.Settings.Protocollo = PROT.KERNEL Then
                     ComRS232_1.Write(sTmp)
                 Else
                     ComRS232_1.Write(ElencoByte, 0, ElencoByte.Length)
                 End If
             Else
                 ComRS232_2.DiscardInBuffer() 'Scarico buffer in lettura
-                ComRS232_2.ReadTimeout = 1500 'TimeOut in lettura 1,5 secondi
-                ComRS232_2.WriteTimeout = 1500
-                If My.Settings.Protocollo = 0 Then
+                ComRS232_2.ReadTimeout = READ_TIMEOUT_SER 'TimeOut in lettura 1,5 secondi
+                ComRS232_2.WriteTimeout = WRITE_TIMEOUT_SER
+                If My.Settings.Protocollo = PROT.KERNEL Then
                     ComRS232_2.Write(sTmp)
                 Else
                     ComRS232_2.Write(ElencoByte, 0, ElencoByte.Length)
                 End If
             End If
 
-            Return AttesaRS232Stringa(Chr(3), True, 1500, COM_Used)
+            Return AttesaRS232Stringa(Chr(ETX), True, READ_TIMEOUT_SER, COM_Used)
         End If
 
     End Function
@@ -1167,7 +1167,7 @@ Module Funzioni_Programma
                     Throw New ApplicationException(ResourcesLang.Item(65))
                 End If
 
-                If My.Settings.Protocollo = 0 Then
+                If My.Settings.Protocollo = PROT.KERNEL Then
                     PattFound = tmp.Contains(CheckRisp)
                 Else
                     PattFound = tmp.Length >= CharToWait
@@ -1217,13 +1217,13 @@ Module Funzioni_Programma
 
                 Do While ServerStream.DataAvailable
                     Dim TmpRead As Integer = ServerStream.ReadByte
-                    If My.Settings.Protocollo = 0 Then
-                        ' Kernel bytes are kept as characters so the Chr(3) search works. IEC101
+                    If My.Settings.Protocollo = PROT.KERNEL Then
+                        ' Kernel bytes are kept as characters so the Chr(ETX) search works. IEC101
                         ' bytes are decoded as AttesaRS232Stringa decodes them, for FasiIEC. Modbus
                         ' bytes are kept as two hex digits each, which is why TCP reply lengths
                         ' are doubled.
                         tmp = tmp & ChrW(TmpRead)
-                    ElseIf My.Settings.Protocollo = 2 Then
+                    ElseIf My.Settings.Protocollo = PROT.IEC101 Then
                         tmp = tmp & Encoding.Default.GetString({CByte(TmpRead)})
                     Else
                         tmp = tmp & Hex(TmpRead).PadLeft(2, "0")
@@ -1234,7 +1234,7 @@ Module Funzioni_Programma
                     Throw New ApplicationException(ResourcesLang.Item(65))
                 End If
 
-                If My.Settings.Protocollo = 0 Then
+                If My.Settings.Protocollo = PROT.KERNEL Then
                     PattFound = tmp.Contains(CheckRisp)
                 Else
                     PattFound = tmp.Length >= CharToWait
@@ -1302,10 +1302,10 @@ Module Funzioni_Programma
                     ' Same layout as ActivationMsg but 21 bytes long. Bytes 4 to 18 are the 15
                     ' counted by both length fields and summed by CheckSumIEC(4).
                     ReDim Preserve ElencoByte(20)
-                    ElencoByte(0) = 104 'Start messaggio lunghezza variabile
+                    ElencoByte(0) = IEC_HEAD 'Start messaggio lunghezza variabile
                     ElencoByte(1) = 15 'Lunghezza primo campo 15
                     ElencoByte(2) = 15 'Lunghezza secondo campo 15
-                    ElencoByte(3) = 104
+                    ElencoByte(3) = IEC_HEAD
                     ElencoByte(4) = 115
                     ElencoByte(5) = SlaveNum 'Indirizzo slave
                     ElencoByte(6) = 103
@@ -1326,7 +1326,7 @@ Module Funzioni_Programma
                     ' CByte throws.
                     ElencoByte(18) = CByte(Date.Today.Year - 2000)
                     ElencoByte(19) = CheckSumIEC(4)
-                    ElencoByte(20) = 22
+                    ElencoByte(20) = IEC_STOP
                     CharToWait = 4 + 1
                 Case 17
                     FixedLenMsg(SlaveNum, 91, 21)
@@ -1515,11 +1515,11 @@ Module Funzioni_Programma
     ''' </summary>
     Public Sub FixedLenMsg(ByVal NodeAddr As Byte, ByVal FunctionCode As Byte, ByVal Ctw As Byte)
         ReDim Preserve ElencoByte(4)
-        ElencoByte(0) = 16
+        ElencoByte(0) = IEC_START
         ElencoByte(1) = FunctionCode
         ElencoByte(2) = NodeAddr
         ElencoByte(3) = CheckSumIEC(1)
-        ElencoByte(4) = 22
+        ElencoByte(4) = IEC_STOP
 
         CharToWait = Ctw
     End Sub
@@ -1530,10 +1530,10 @@ Module Funzioni_Programma
     ''' </summary>
     Public Sub ActivationMsg(ByVal NodeAddr As Byte, ByVal ActCommand As Byte, ByVal Qualifier As Byte)
         ReDim Preserve ElencoByte(14)
-        ElencoByte(0) = 104 'Start messaggio lunghezza variabile
+        ElencoByte(0) = IEC_HEAD 'Start messaggio lunghezza variabile
         ElencoByte(1) = 9 'Lunghezza primo campo 9
         ElencoByte(2) = 9 'Lunghezza secondo campo 9
-        ElencoByte(3) = 104
+        ElencoByte(3) = IEC_HEAD
         ElencoByte(4) = 83
         ElencoByte(5) = NodeAddr
         ElencoByte(6) = ActCommand
@@ -1544,7 +1544,7 @@ Module Funzioni_Programma
         ElencoByte(11) = 0 'Indirizzo gruppo pari a zero messaggio broadcast
         ElencoByte(12) = Qualifier
         ElencoByte(13) = CheckSumIEC(4)
-        ElencoByte(14) = 22
+        ElencoByte(14) = IEC_STOP
         CharToWait = 4 + 1
     End Sub
 

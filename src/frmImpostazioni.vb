@@ -273,10 +273,10 @@ Public Class frmImpostazioni
         End If
 
         ' Controllo aggiuntivo dei tasti premuti
-        If (e.KeyCode >= 48) AndAlso (e.KeyCode <= 57) Then Exit Sub ' Numeri, parte alta della tastiera
+        If (e.KeyCode >= Keys.D0) AndAlso (e.KeyCode <= Keys.D9) Then Exit Sub ' Numeri, parte alta della tastiera
         ' A digit pressed with Shift or Alt still exits here, but SuppressKeyPress was already set
         ' above, so it is blocked.
-        If (e.KeyCode >= 96) AndAlso (e.KeyCode <= 105) Then Exit Sub ' Numeri, tastierino numerico
+        If (e.KeyCode >= Keys.NumPad0) AndAlso (e.KeyCode <= Keys.NumPad9) Then Exit Sub ' Numeri, tastierino numerico
 
         ' Backspace o delete o home o end
         If (e.KeyCode = Keys.Back) OrElse (e.KeyCode = Keys.Delete) Then Exit Sub

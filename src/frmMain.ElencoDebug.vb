@@ -50,33 +50,33 @@ Partial Public Class frmMain
             ' their values from the previous call.
             Select Case CheckedButtonName
                 Case "CheckButtonInstCurr"
-                    FirstData_KER = If((My.Settings.Type_Slave = 2), 160, 256)
+                    FirstData_KER = If((My.Settings.Type_Slave = TYPE.ST1), 160, 256)
                     FirstData_MOD = 30002
                     NumData = ArrayNumChans(RealNumChans)
                 Case "CheckButtonParametri"
-                    FirstData_KER = If((My.Settings.Type_Slave = 2), 240, 288)
+                    FirstData_KER = If((My.Settings.Type_Slave = TYPE.ST1), 240, 288)
                     FirstData_MOD = 30040
                     ' Parameter rows number 8 when Protocollo = 2 and 11 otherwise. With 8 rows,
                     ' the labels for indices 8 to 10 are never used.
-                    NumData = If((My.Settings.Protocollo = 2), 8, 11)
+                    NumData = If((My.Settings.Protocollo = PROT.IEC101), 8, 11)
                 Case "CheckButtonRMSCurr"
-                    FirstData_KER = If((My.Settings.Type_Slave = 2), 192, 320)
+                    FirstData_KER = If((My.Settings.Type_Slave = TYPE.ST1), 192, 320)
                     FirstData_MOD = 30052
                     NumData = ArrayNumChans(RealNumChans)
                 Case "CheckButtonOffsetCurr"
-                    FirstData_KER = If((My.Settings.Type_Slave = 2), 544, 880)
+                    FirstData_KER = If((My.Settings.Type_Slave = TYPE.ST1), 544, 880)
                     FirstData_MOD = 40002
                     ' Offset rows are the channels plus 8 extra rows on type 2 units, or plus 7 on
                     ' others. With 16 channels that gives 24 rows on type 2, where rows 16 to 23
                     ' are the extras. On other types there are 23 rows, so the "Offset T_3" case
                     ' at channels + 7 is never reached.
-                    NumData = ArrayNumChans(RealNumChans) + If((My.Settings.Type_Slave = 2), 8, 7)
+                    NumData = ArrayNumChans(RealNumChans) + If((My.Settings.Type_Slave = TYPE.ST1), 8, 7)
                 Case "CheckButtonGuadagnoCurr"
-                    FirstData_KER = If((My.Settings.Type_Slave = 2), 592, 928)
+                    FirstData_KER = If((My.Settings.Type_Slave = TYPE.ST1), 592, 928)
                     FirstData_MOD = 40052
                     ' Gain rows are the channels plus 6 extra rows on type 2 units, or plus 5 on
                     ' others. On other types the row at channels + 5 ("T_3") does not exist.
-                    NumData = ArrayNumChans(RealNumChans) + If((My.Settings.Type_Slave = 2), 6, 5)
+                    NumData = ArrayNumChans(RealNumChans) + If((My.Settings.Type_Slave = TYPE.ST1), 6, 5)
                 Case "CheckButtonStatoFusibili"
                     ' Both unit types use the same start address here.
                     FirstData_KER = 6
@@ -103,7 +103,7 @@ Partial Public Class frmMain
             End If
 
             'ATTIVO SOGLIE CORRENTE E TENSIONE SOLO PER ST2V5HS_ METER
-            If (My.Settings.Ser_Rem = False) OrElse (My.Settings.Protocollo = 2) Then
+            If (My.Settings.Ser_Rem = False) OrElse (My.Settings.Protocollo = PROT.IEC101) Then
                 tsmSogliaCorrente.Enabled = False
                 tsmSogliaTensione.Enabled = False
             Else
@@ -271,7 +271,7 @@ Partial Public Class frmMain
                                 ' On type 2 units T_3 occupies row 5, which moves the current row
                                 ' to 6 and the power row to 7. Other types use rows 5 to 7 for
                                 ' current, kW and W.
-                                If My.Settings.Type_Slave <> 2 Then
+                                If My.Settings.Type_Slave <> TYPE.ST1 Then
                                     dgvSlave(0, 5).Value = ResourcesLang(91)
 
                                     dgvSlave(2, 5).Value = "A / 10"
@@ -282,7 +282,7 @@ Partial Public Class frmMain
                                     dgvSlave(3, 5).Value = "[-22,0...+83,0]"
                                 End If
                             Case 6
-                                If My.Settings.Type_Slave <> 2 Then
+                                If My.Settings.Type_Slave <> TYPE.ST1 Then
                                     dgvSlave(0, 6).Value = ResourcesLang(92) & " KW"
                                     dgvSlave(2, 6).Value = "KW"
                                     dgvSlave(3, 6).Value = ""
@@ -292,7 +292,7 @@ Partial Public Class frmMain
                                     dgvSlave(3, 6).Value = ""
                                 End If
                             Case 7
-                                If My.Settings.Type_Slave <> 2 Then
+                                If My.Settings.Type_Slave <> TYPE.ST1 Then
                                     dgvSlave(0, 7).Value = ResourcesLang(92) & " W"
                                     dgvSlave(2, 7).Value = "W"
                                     dgvSlave(3, 7).Value = ""

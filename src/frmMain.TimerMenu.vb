@@ -146,7 +146,7 @@ Partial Public Class frmMain
                 tssLabelStato.Image = My.Resources.Info32
             End If
 
-            If My.Settings.Protocollo = 2 Then    ' IEC
+            If My.Settings.Protocollo = PROT.IEC101 Then    ' IEC
 
                 Dim max As Integer
                 ' The fuse view has one row per channel of the current model; the other views have
@@ -419,7 +419,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub tsmSogliaCorrente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSogliaCorrente.Click
-        IdWrite = 40047
+        IdWrite = CURRENT_THRESHOLD
         MaxValInput = 1000
         FlgRestart = False
         Titolo = ResourcesLang(117)     ' Soglia Corrente
@@ -437,7 +437,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub tsmSogliaTensione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSogliaTensione.Click
-        IdWrite = 40048
+        IdWrite = VOLTAGE_THRESHOLD
         MaxValInput = 1000
         FlgRestart = False
         Titolo = ResourcesLang(119)     ' Soglia Tensione
@@ -456,7 +456,7 @@ Partial Public Class frmMain
         If MessageBox.Show(ResourcesLang(113), ResourcesLang(108), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             frmParita.ShowDialog()
             If NewVal <> String.Empty Then
-                IdWrite = 40036
+                IdWrite = PARITY
                 WriteVal = CLng(NewVal)
                 ' Only the parity change asks for a restart after the write.
                 FlgRestart = True
@@ -475,7 +475,7 @@ Partial Public Class frmMain
     Private Sub tsmAbilitazioneScrittura_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmAbilitazioneScrittura.Click
 
         If MessageBox.Show(ResourcesLang(115), ResourcesLang(114), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-            IdWrite = 40100
+            IdWrite = WRITE_ENA
             WriteVal = 21845L
             FlgRestart = False
             FlgWrite = 1

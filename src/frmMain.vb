@@ -25,41 +25,41 @@ Partial Public Class frmMain
 
         ' aggiorna lo stato degli oggetti menu' della lingua selezionata
         ' in base alle impostazioni specificate
-        tsmItaliano.Checked = My.Settings.LinguaPC = 0
-        tsmInglese.Checked = My.Settings.LinguaPC = 1
-        tsmPolacco.Checked = My.Settings.LinguaPC = 2
-        tsmTedesco.Checked = My.Settings.LinguaPC = 3
+        tsmItaliano.Checked = My.Settings.LinguaPC = IDLINGUA.ITALIANO
+        tsmInglese.Checked = My.Settings.LinguaPC = IDLINGUA.INGLESE
+        tsmPolacco.Checked = My.Settings.LinguaPC = IDLINGUA.POLACCO
+        tsmTedesco.Checked = My.Settings.LinguaPC = IDLINGUA.TEDESCO
 
         ' se i temi sono stati abilitati nel file app.manifest
         ' puo' essere invocata la seguente funzione per cambiare
         ' il tema della grafica in modo da emulare il ribbon Office 2010 e altri
         Select Case My.Settings.Tema
-            Case 0
+            Case TEMI.BLUE
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Blue
-                AggiornaSelezioneTema(True, False, False, False, False, False, False, False, 0)
-            Case 2
+                AggiornaSelezioneTema(True, False, False, False, False, False, False, False, TEMI.BLUE)
+            Case TEMI.BLACK
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Black
-                AggiornaSelezioneTema(False, False, True, False, False, False, False, False, 2)
-            Case 3
+                AggiornaSelezioneTema(False, False, True, False, False, False, False, False, TEMI.BLACK)
+            Case TEMI.SPARKLEORANGE
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleOrange
-                AggiornaSelezioneTema(False, False, False, True, False, False, False, False, 3)
-            Case 4
+                AggiornaSelezioneTema(False, False, False, True, False, False, False, False, TEMI.SPARKLEORANGE)
+            Case TEMI.SPARKLEPURPLE
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparklePurple
-                AggiornaSelezioneTema(False, False, False, False, True, False, False, False, 4)
-            Case 5
+                AggiornaSelezioneTema(False, False, False, False, True, False, False, False, TEMI.SPARKLEPURPLE)
+            Case TEMI.SPARKLEBLUE
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleBlue
-                AggiornaSelezioneTema(False, False, False, False, False, True, False, False, 5)
-            Case 6
+                AggiornaSelezioneTema(False, False, False, False, False, True, False, False, TEMI.SPARKLEBLUE)
+            Case TEMI.SYSTEM
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
-                AggiornaSelezioneTema(False, False, False, False, False, False, True, False, 6)
-            Case 7
+                AggiornaSelezioneTema(False, False, False, False, False, False, True, False, TEMI.SYSTEM)
+            Case TEMI.PROFESSIONAL
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
-                AggiornaSelezioneTema(False, False, False, False, False, False, False, True, 7)
+                AggiornaSelezioneTema(False, False, False, False, False, False, False, True, TEMI.PROFESSIONAL)
             ' Tema 1 and any unknown value both land here. AggiornaSelezioneTema then saves 1, so
             ' an out-of-range setting is rewritten as Silver.
             Case Else
                 VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Silver
-                AggiornaSelezioneTema(False, True, False, False, False, False, False, False, 1)
+                AggiornaSelezioneTema(False, True, False, False, False, False, False, False, TEMI.SILVER)
         End Select
 
         ' aggiorna la lingua dell'interfaccia in base alla preferenza utente
@@ -102,7 +102,7 @@ Partial Public Class frmMain
         frmOffline.ShowDialog()
 
         ' abilita o disattiva il pulsante per il controllo degli stati hw della slave
-        CheckButtonStatoFusibili.Enabled = My.Settings.Type_Slave <> 2
+        CheckButtonStatoFusibili.Enabled = My.Settings.Type_Slave <> TYPE.ST1
 
 
         ' Building the tree selects the first slave node, which raises AfterSelect and sets
@@ -221,7 +221,7 @@ Partial Public Class frmMain
         ' reapplied and the setting is not saved again.
         If Not tsmTemaOffice2010Blue.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Blue
-            AggiornaSelezioneTema(True, False, False, False, False, False, False, False, 0)
+            AggiornaSelezioneTema(True, False, False, False, False, False, False, False, TEMI.BLUE)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -229,7 +229,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaOffice2010Silver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaOffice2010Silver.Click
         If Not tsmTemaOffice2010Silver.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Silver
-            AggiornaSelezioneTema(False, True, False, False, False, False, False, False, 1)
+            AggiornaSelezioneTema(False, True, False, False, False, False, False, False, TEMI.SILVER)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -237,7 +237,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaOffice2010Black_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaOffice2010Black.Click
         If Not tsmTemaOffice2010Black.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.Office2010Black
-            AggiornaSelezioneTema(False, False, True, False, False, False, False, False, 2)
+            AggiornaSelezioneTema(False, False, True, False, False, False, False, False, TEMI.BLACK)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -245,7 +245,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaSparkleOrange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaSparkleOrange.Click
         If Not tsmTemaSparkleOrange.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleOrange
-            AggiornaSelezioneTema(False, False, False, True, False, False, False, False, 3)
+            AggiornaSelezioneTema(False, False, False, True, False, False, False, False, TEMI.SPARKLEORANGE)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -253,7 +253,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaSparklePurple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaSparklePurple.Click
         If Not tsmTemaSparklePurple.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparklePurple
-            AggiornaSelezioneTema(False, False, False, False, True, False, False, False, 4)
+            AggiornaSelezioneTema(False, False, False, False, True, False, False, False, TEMI.SPARKLEPURPLE)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -261,7 +261,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaSparkleBlue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaSparkleBlue.Click
         If Not tsmTemaSparkleBlue.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.SparkleBlue
-            AggiornaSelezioneTema(False, False, False, False, False, True, False, False, 5)
+            AggiornaSelezioneTema(False, False, False, False, False, True, False, False, TEMI.SPARKLEBLUE)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -269,7 +269,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaProfessionalSystem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaProfessionalSystem.Click
         If Not tsmTemaProfessionalSystem.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalSystem
-            AggiornaSelezioneTema(False, False, False, False, False, False, True, False, 6)
+            AggiornaSelezioneTema(False, False, False, False, False, False, True, False, TEMI.SYSTEM)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -277,7 +277,7 @@ Partial Public Class frmMain
     Private Sub tsmTemaProfessionalOffice2003_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTemaProfessionalOffice2003.Click
         If Not tsmTemaProfessionalOffice2003.Checked Then
             VelteRa_Manager.GlobalPaletteMode = PaletteModeManager.ProfessionalOffice2003
-            AggiornaSelezioneTema(False, False, False, False, False, False, False, True, 7)
+            AggiornaSelezioneTema(False, False, False, False, False, False, False, True, TEMI.PROFESSIONAL)
             AggiornaStatusStripMain()
         End If
     End Sub
@@ -574,7 +574,7 @@ ExitProcSel:
         ' Check if the device header were clicked for modification
         If e.RowIndex < 0 Then Exit Sub
         ' With Protocollo 2 no cell is editable, and the selection is not moved to column 1.
-        If My.Settings.Protocollo = 2 Then Exit Sub
+        If My.Settings.Protocollo = PROT.IEC101 Then Exit Sub
 
         ' Column 4 is the only editable column, and a write is accepted only while FlgStartDebug
         ' is set.

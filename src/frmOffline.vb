@@ -5,10 +5,10 @@ Public Class frmOffline
         Me.BringToFront()
 
         'RIPRISTINO LA LINGUA
-        tsmItaliano.Checked = My.Settings.LinguaPC = 0
-        tsmInglese.Checked = My.Settings.LinguaPC = 1
-        tsmPolacco.Checked = My.Settings.LinguaPC = 2
-        tsmTedesco.Checked = My.Settings.LinguaPC = 3
+        tsmItaliano.Checked = My.Settings.LinguaPC = IDLINGUA.ITALIANO
+        tsmInglese.Checked = My.Settings.LinguaPC = IDLINGUA.INGLESE
+        tsmPolacco.Checked = My.Settings.LinguaPC = IDLINGUA.POLACCO
+        tsmTedesco.Checked = My.Settings.LinguaPC = IDLINGUA.TEDESCO
 
         frmMain.tssLabelStato.Text = String.Empty
         frmMain.tssLabelStato.Image = Nothing
@@ -43,10 +43,10 @@ Public Class frmOffline
         AggiornaLingua(False)
         AggiornaTestiOffline()
 
-        frmMain.tsmItaliano.Checked = My.Settings.LinguaPC = 0
-        frmMain.tsmInglese.Checked = My.Settings.LinguaPC = 1
-        frmMain.tsmPolacco.Checked = My.Settings.LinguaPC = 2
-        frmMain.tsmTedesco.Checked = My.Settings.LinguaPC = 3
+        frmMain.tsmItaliano.Checked = My.Settings.LinguaPC = IDLINGUA.ITALIANO
+        frmMain.tsmInglese.Checked = My.Settings.LinguaPC = IDLINGUA.INGLESE
+        frmMain.tsmPolacco.Checked = My.Settings.LinguaPC = IDLINGUA.POLACCO
+        frmMain.tsmTedesco.Checked = My.Settings.LinguaPC = IDLINGUA.TEDESCO
     End Sub
 
     ''' <summary>
@@ -75,7 +75,7 @@ Public Class frmOffline
 
         FlgMultidrop = False
         ' The mode choice is shown only for Ser_Rem with a protocol other than 2.
-        If My.Settings.Ser_Rem = True AndAlso My.Settings.Protocollo <> 2 Then
+        If My.Settings.Ser_Rem = True AndAlso My.Settings.Protocollo <> PROT.IEC101 Then
             frmSceltaModalita.ShowDialog()
         End If
 

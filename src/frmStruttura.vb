@@ -68,14 +68,14 @@ Public Class frmStruttura
 
         ' The six protocol labels and picSfondo share the same area. Exactly one of the two is
         ' visible, chosen by Protocollo = 2.
-        Me.lblMessaggio_1.Visible = My.Settings.Protocollo = 2
-        Me.lblMessaggio_2.Visible = My.Settings.Protocollo = 2
-        Me.lblMessaggio_3.Visible = My.Settings.Protocollo = 2
-        Me.lblMessaggio_4.Visible = My.Settings.Protocollo = 2
-        Me.lblMessaggio_5.Visible = My.Settings.Protocollo = 2
-        Me.lblMessaggio_6.Visible = My.Settings.Protocollo = 2
+        Me.lblMessaggio_1.Visible = My.Settings.Protocollo = PROT.IEC101
+        Me.lblMessaggio_2.Visible = My.Settings.Protocollo = PROT.IEC101
+        Me.lblMessaggio_3.Visible = My.Settings.Protocollo = PROT.IEC101
+        Me.lblMessaggio_4.Visible = My.Settings.Protocollo = PROT.IEC101
+        Me.lblMessaggio_5.Visible = My.Settings.Protocollo = PROT.IEC101
+        Me.lblMessaggio_6.Visible = My.Settings.Protocollo = PROT.IEC101
 
-        Me.picSfondo.Visible = Not (My.Settings.Protocollo = 2)
+        Me.picSfondo.Visible = Not (My.Settings.Protocollo = PROT.IEC101)
 
         AggiornaTestiRichiesta()
         AggiornaVisualizzazioneCanali()

@@ -48,7 +48,7 @@ Public Class frmTLG0404
         Address_TLG_0404 = cmbIndirizzi.SelectedIndex + 1
 
         ' Selezone Locazioni Ingressi in base al protocollo
-        If My.Settings.Protocollo = 0 Then
+        If My.Settings.Protocollo = PROT.KERNEL Then
             ' Protocollo ASCII
             Loc_Inp_TLG_0404(0) = "1001"
             Loc_Inp_TLG_0404(1) = "1002"
@@ -210,7 +210,7 @@ Public Class frmTLG0404
 
     Private Sub btnOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnON.Click
 
-        If My.Settings.Protocollo = 0 Then
+        If My.Settings.Protocollo = PROT.KERNEL Then
             IdWrite = 1005
         Else
             IdWrite = 40001
@@ -225,7 +225,7 @@ Public Class frmTLG0404
 
     Private Sub btnOFF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOFF.Click
 
-        If My.Settings.Protocollo = 0 Then
+        If My.Settings.Protocollo = PROT.KERNEL Then
             IdWrite = 1005
         Else
             IdWrite = 40001
@@ -238,7 +238,7 @@ Public Class frmTLG0404
 
     Private Sub btnNewVal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewVal.Click
 
-        If My.Settings.Protocollo = 0 Then
+        If My.Settings.Protocollo = PROT.KERNEL Then
             IdWrite = 1006
         Else
             IdWrite = 40002
