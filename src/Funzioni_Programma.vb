@@ -991,11 +991,11 @@ Module Funzioni_Programma
 
         Try
             Dim CampoDati As String
-            Dim TMP_CharToWait As Integer
+            Dim CifreDati As Integer
 
-            TMP_CharToWait = If(Dimension = "WORD_WIDE", 4, 8)
+            CifreDati = If(Dimension = "WORD_WIDE", 4, 8)
 
-            CampoDati = Hex(WRValue).PadLeft(TMP_CharToWait, "0")
+            CampoDati = Hex(WRValue).PadLeft(CifreDati, "0")
 
             Dim AddrHex, StartModbus, Request As String
             AddrHex = Hex(My.Settings.Addr_Slave + SlaveSelected).PadLeft(2, "0")
@@ -1092,12 +1092,12 @@ Module Funzioni_Programma
 
     End Function
 
-    Public Function InvioDati(ByVal sTmp As String, ByVal COM_Used As Byte) As String
+    Public Function InvioDati(ByVal Pacchetto As String, ByVal COM_Used As Byte) As String
         If (My.Settings.Ser_Rem = False) Then
             ' Kernel frames go out as their ASCII text. Modbus and IEC101 frames go out from
             ' ElencoByte, which must already hold the encoded request.
             If My.Settings.Protocollo = PROT.KERNEL Then 'invio ASCII su TCP solo per protocollo KERNEL!!!
-                Dim outStream As Byte() = System.Text.Encoding.ASCII.GetBytes(sTmp)
+                Dim outStream As Byte() = System.Text.Encoding.ASCII.GetBytes(Pacchetto)
                 ServerStream.Write(outStream, 0, outStream.Length)
             Else 'MODBUS TCP
                 ServerStream.Write(ElencoByte, 0, ElencoByte.Length)
@@ -1117,7 +1117,7 @@ Module Funzioni_Programma
                 ComRS232_1.ReadTimeout = READ_TIMEOUT_SER 'TimeOut in lettura 1,5 secondi
                 ComRS232_1.WriteTimeout = WRITE_TIMEOUT_SER
                 If My.Settings.Protocollo = PROT.KERNEL Then
-                    ComRS232_1.Write(sTmp)
+                    ComRS232_1.Write(Pacchetto)
                 Else
                     ComRS232_1.Write(ElencoByte, 0, ElencoByte.Length)
                 End If
@@ -1126,7 +1126,7 @@ Module Funzioni_Programma
                 ComRS232_2.ReadTimeout = READ_TIMEOUT_SER 'TimeOut in lettura 1,5 secondi
                 ComRS232_2.WriteTimeout = WRITE_TIMEOUT_SER
                 If My.Settings.Protocollo = PROT.KERNEL Then
-                    ComRS232_2.Write(sTmp)
+                    ComRS232_2.Write(Pacchetto)
                 Else
                     ComRS232_2.Write(ElencoByte, 0, ElencoByte.Length)
                 End If
@@ -1558,12 +1558,12 @@ Module Funzioni_Programma
     ''' Each frame becomes one log line of hex bytes with a direction prefix. LogSeriale grows by
     ''' one and IdLineLog points at the next free entry.
     ''' </summary>
-    Private Sub ScriviRigaLogKernel(ByVal FlgTx As Boolean, ByVal sTmp As String)
+    Private Sub ScriviRigaLogKernel(ByVal FlgTx As Boolean, ByVal Pacchetto As String)
         Dim j As Integer
         ReDim Preserve LogSeriale(IdLineLog) 'Preparo campo LogSeriale
         LogSeriale(IdLineLog) = If(FlgTx, "T >> ", "R << ")
-        For j = 0 To sTmp.Length - 1
-            LogSeriale(IdLineLog) = LogSeriale(IdLineLog) & Hex(Asc(sTmp.Substring(j, 1))).PadLeft(2, "0")
+        For j = 0 To Pacchetto.Length - 1
+            LogSeriale(IdLineLog) = LogSeriale(IdLineLog) & Hex(Asc(Pacchetto.Substring(j, 1))).PadLeft(2, "0")
             LogSeriale(IdLineLog) = LogSeriale(IdLineLog) & " "
         Next
         IdLineLog = IdLineLog + 1
@@ -1573,19 +1573,19 @@ Module Funzioni_Programma
     ''' On transmit the hex text is also decoded into ElencoByte. The array ends at the exact frame
     ''' length, so bytes left from a longer earlier frame are not sent.
     ''' </summary>
-    Private Sub ScriviRigaLogModbus(ByVal FlgTx As Boolean, ByVal Tmp1 As String)
+    Private Sub ScriviRigaLogModbus(ByVal FlgTx As Boolean, ByVal Pacchetto As String)
         ReDim Preserve LogSeriale(IdLineLog) 'Preparo campo LogSeriale
         LogSeriale(IdLineLog) = If(FlgTx, "T >> ", "R << ")
         If FlgTx Then
-            For j = 0 To (Tmp1.Length / 2) - 1
+            For j = 0 To (Pacchetto.Length / 2) - 1
                 ReDim Preserve ElencoByte(j)
-                ElencoByte(j) = Convert.ToByte(Tmp1.Substring(j * 2, 2), 16)
+                ElencoByte(j) = Convert.ToByte(Pacchetto.Substring(j * 2, 2), 16)
                 LogSeriale(IdLineLog) = LogSeriale(IdLineLog) & Hex(ElencoByte(j)).PadLeft(2, "0")
                 LogSeriale(IdLineLog) = LogSeriale(IdLineLog) & " "
             Next
         Else
-            For j = 0 To Tmp1.Length - 1
-                LogSeriale(IdLineLog) = LogSeriale(IdLineLog) & Hex(Asc(Tmp1.Substring(j, 1))).PadLeft(2, "0")
+            For j = 0 To Pacchetto.Length - 1
+                LogSeriale(IdLineLog) = LogSeriale(IdLineLog) & Hex(Asc(Pacchetto.Substring(j, 1))).PadLeft(2, "0")
                 LogSeriale(IdLineLog) = LogSeriale(IdLineLog) & " "
             Next
         End If
