@@ -1,5 +1,4 @@
 Partial Public Class frmMain
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     ''' <summary>
     ''' A form that holds focusable controls usually passes focus to a child control, so this event

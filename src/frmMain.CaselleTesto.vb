@@ -1,6 +1,5 @@
 Imports ComponentFactory.Krypton.Toolkit
 Partial Public Class frmMain
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     Private Sub tsmInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmInfo.Click
         frmInfo.ShowDialog()

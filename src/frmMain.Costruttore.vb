@@ -2,8 +2,6 @@ Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class frmMain
 
-    Inherits KryptonForm
-
     ''' <summary>
     ''' The fields below are declared without New, so they stay Nothing until InitializeComponent
     ''' assigns them; any code that touches a control belongs after this call.

@@ -1,8 +1,6 @@
 Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class frmMain
-    Inherits KryptonForm
-
 
     Public Sub AggiornaElencoDebug()
         Try

@@ -3,7 +3,6 @@ Imports System.Threading
 Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class frmMain
-    Inherits KryptonForm
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim Ret As Integer

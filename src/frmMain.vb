@@ -2,7 +2,6 @@ Imports System.IO
 Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class frmMain
-    Inherits KryptonForm
 
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
