@@ -1,4 +1,3 @@
-Imports ComponentFactory.Krypton.Toolkit
 Partial Public Class frmMain
 
     Private Sub tsmInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmInfo.Click

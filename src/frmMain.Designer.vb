@@ -1,5 +1,3 @@
-Imports ComponentFactory.Krypton.Toolkit
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmMain
     Inherits KryptonForm

@@ -1,5 +1,3 @@
-Imports ComponentFactory.Krypton.Toolkit
-
 Partial Public Class frmMain
 
     Public Sub AggiornaElencoDebug()

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Threading
-Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class frmMain
 

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class frmMain
 
